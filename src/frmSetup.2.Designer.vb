@@ -1,0 +1,53 @@
+Partial Class frmSetup
+     Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cboAlarm4Type As System.Windows.Forms.ComboBox
+    Friend WithEvents chkAlarm4Sat As System.Windows.Forms.CheckBox
+    Friend WithEvents chkAlarm4Fri As System.Windows.Forms.CheckBox
+    Friend WithEvents chkAlarm4Thu As System.Windows.Forms.CheckBox
+    Friend WithEvents chkAlarm4Wed As System.Windows.Forms.CheckBox
+    Friend WithEvents chkAlarm4Tue As System.Windows.Forms.CheckBox
+    Friend WithEvents chkAlarm4Mon As System.Windows.Forms.CheckBox
+    Friend WithEvents chkAlarm4Sun As System.Windows.Forms.CheckBox
+    Friend WithEvents dtAlarm4Time As System.Windows.Forms.DateTimePicker
+    Friend WithEvents tabAlarm5 As System.Windows.Forms.TabPage
+    Friend WithEvents pnlAlarm5 As System.Windows.Forms.Panel
+    Friend WithEvents cboAlarm5Clock As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAlarm5Type As System.Windows.Forms.ComboBox
+    Friend WithEvents chkAlarm5Sat As System.Windows.Forms.CheckBox
+    Friend WithEvents chkAlarm5Fri As System.Windows.Forms.CheckBox
+    Friend WithEvents chkAlarm5Thu As System.Windows.Forms.CheckBox
+    Friend WithEvents chkAlarm5Wed As System.Windows.Forms.CheckBox
+    Friend WithEvents chkAlarm5Tue As System.Windows.Forms.CheckBox
+    Friend WithEvents chkAlarm5Mon As System.Windows.Forms.CheckBox
+    Friend WithEvents chkAlarm5Sun As System.Windows.Forms.CheckBox
+    Friend WithEvents dtAlarm5Time As System.Windows.Forms.DateTimePicker
+    Friend WithEvents groupClockSettings As System.Windows.Forms.GroupBox
+    Friend WithEvents tabClocks As System.Windows.Forms.TabControl
+    Friend WithEvents pageLocal As System.Windows.Forms.TabPage
+    Friend WithEvents pnlLocalDisplayMode As System.Windows.Forms.Panel
+    Friend WithEvents rbLocalHidden As System.Windows.Forms.RadioButton
+    Friend WithEvents rbLocal24Hour As System.Windows.Forms.RadioButton
+    Friend WithEvents rbLocal12Hour As System.Windows.Forms.RadioButton
+    Friend WithEvents lblLocalTimeName As System.Windows.Forms.Label
+    Friend WithEvents lblLocalBackColor As System.Windows.Forms.Label
+    Friend WithEvents lblLocalNameColor As System.Windows.Forms.Label
+    Friend WithEvents lblLocalTimeColor As System.Windows.Forms.Label
+    Friend WithEvents pageUTC As System.Windows.Forms.TabPage
+    Friend WithEvents pnlUTCdisplayMode As System.Windows.Forms.Panel
+    Friend WithEvents rbUTCHidden As System.Windows.Forms.RadioButton
+    Friend WithEvents rbUTC24Hour As System.Windows.Forms.RadioButton
+    Friend WithEvents rbUTC12Hour As System.Windows.Forms.RadioButton
+    Friend WithEvents lblUTCname As System.Windows.Forms.Label
+    Friend WithEvents lblUTCbackColor As System.Windows.Forms.Label
+    Friend WithEvents lblUTCnameColor As System.Windows.Forms.Label
+    Friend WithEvents lblUTCtimeColor As System.Windows.Forms.Label
+    Friend WithEvents pageWorld1 As System.Windows.Forms.TabPage
+    Friend WithEvents pnlWorldTime1DisplayMode As System.Windows.Forms.Panel
+    Friend WithEvents rbWorld1Hidden As System.Windows.Forms.RadioButton
+    Friend WithEvents rbWorld1_24Hour As System.Windows.Forms.RadioButton
+    Friend WithEvents rbWorld1_12Hour As System.Windows.Forms.RadioButton
+    Friend WithEvents cboWorldTime1 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblWorld1BackColor As System.Windows.Forms.Label
+    Friend WithEvents lblWorld1NameColor As System.Windows.Forms.Label
+End Class
