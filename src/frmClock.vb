@@ -267,9 +267,9 @@ Public Class frmClock
         ClockInfo = ClockSetupInfo(ClockNr)
         ' A hidden clock gets an empty string. The month abbreviation follows the current culture.
         Select Case ClockInfo.DisplayType
-            Case enumDisplayType.DISPLAY_12HRS
+            Case enumDisplayType.DISPLAY_12HOUR
                 sNow = Format(TimeNow, "dd-MMM-yyyy hh:mm:ss tt")
-            Case enumDisplayType.DISPLAY_24HRS
+            Case enumDisplayType.DISPLAY_24HOUR
                 sNow = Format(TimeNow, "dd-MMM-yyyy HH:mm:ss")
             Case enumDisplayType.DISPLAY_HIDDEN
                 sNow = ""
@@ -301,6 +301,56 @@ Public Class frmClock
         DisplayTime(enumClock.CLOCK_WORLD3, AuxNow(enumClock.CLOCK_WORLD3))
 
         If DisplayArrangement = enumDisplayArrangement.ARRANGE_SINGLE Then ScrollClocks()
+    End Sub
+
+    ''' <summary>
+    ''' An armed alarm goes off when its clock reaches the alarm's hour and minute. Until a left-click
+    ''' on that clock resets it, the clock flashes each second between yellow on red and its kept
+    ''' colours, and the alarm sounds once (Single) or each second (Repeat).
+    ''' </summary>
+    Private Sub ProcessAlarms()
+        Dim SoundNr As Byte
+        Dim Alarm As strucAlarmDef
+        Dim ClockNr As Byte
+
+        For SoundNr = 0 To 4
+            Alarm = AlarmInfo(SoundNr)
+            ClockNr = Alarm.ClockNr
+            If AlarmStatus(SoundNr).AlarmEnabled And Not AlarmStatus(SoundNr).AlarmIsActive And Not AlarmStatus(SoundNr).AlarmIsReset _
+                    And ClockTimes(ClockNr).Hour = Alarm.AlarmTime.Hours And ClockTimes(ClockNr).Minute = Alarm.AlarmTime.Minutes Then
+                'Alarm goes off: keep the clock's colours and sound it
+                AlarmStatus(SoundNr).AlarmIsActive = True
+                saveNameColor = TimeZoneNameColor(ClockNr)
+                saveTimeColor = TimeZoneTimeColor(ClockNr)
+                saveBackColor = TimeZoneBackColor(ClockNr)
+                propAlarmTime = Now
+                PlaySoundFile(Application.StartupPath & "\alarm.wav")
+            End If
+
+            If AlarmStatus(SoundNr).AlarmIsActive Then
+                If AlarmStatus(SoundNr).AlarmIsReset Then
+                    'Stopped by the user: the kept colours come back, and the alarm stays quiet until re-armed on a later day
+                    AlarmStatus(SoundNr).AlarmIsActive = False
+                    TimeZoneNameColor(ClockNr) = saveNameColor
+                    TimeZoneTimeColor(ClockNr) = saveTimeColor
+                    TimeZoneBackColor(ClockNr) = saveBackColor
+                Else
+                    If ClockTimes(ClockNr).Second Mod 2 = 0 Then
+                        TimeZoneNameColor(ClockNr) = Color.Yellow
+                        TimeZoneTimeColor(ClockNr) = Color.Yellow
+                        TimeZoneBackColor(ClockNr) = Color.Red
+                    Else
+                        TimeZoneNameColor(ClockNr) = saveNameColor
+                        TimeZoneTimeColor(ClockNr) = saveTimeColor
+                        TimeZoneBackColor(ClockNr) = saveBackColor
+                    End If
+                    If Alarm.AlarmType = enumAlarmType.ALARM_REPEAT And (Now - propAlarmTime).TotalSeconds >= 1 Then
+                        propAlarmTime = Now
+                        PlaySoundFile(Application.StartupPath & "\alarm.wav")
+                    End If
+                End If
+            End If
+        Next
     End Sub
 
     Public Sub FormatClockDisplay()

@@ -96,9 +96,11 @@ Partial Public Class frmSetup
             If Strings.Left(strAlarmDay, 1) = "|" Then strAlarmDay = Mid$(strAlarmDay, 2)
 
             ' AlarmInfo is indexed from 0, so alarm #n is stored at index n - 1.
-            With AlarmInfo(bytCount)
+            Dim stAlarm As strucAlarmDef = AlarmInfo(bytCount)
+            With stAlarm
                 .AlarmDays = strAlarmDay
             End With
+            AlarmInfo(bytCount) = stAlarm
 
             SetupChanged = True
 
@@ -129,19 +131,25 @@ Partial Public Class frmSetup
             strSender = sender.name
             Select Case strSender
                 Case Is = "cboWorldTime1"
-                    With ClockSetupInfo(enumClock.CLOCK_WORLD1)
+                    Dim stClock As strucClockSetupInfo = ClockSetupInfo(enumClock.CLOCK_WORLD1)
+                    With stClock
                         ' Stores the combo's displayed text, not its index, as the world clock's
                         ' zone.
                         .Description = cboWorldTime1.Text
                     End With
+                    ClockSetupInfo(enumClock.CLOCK_WORLD1) = stClock
                 Case Is = "cboWorldTime2"
-                    With ClockSetupInfo(enumClock.CLOCK_WORLD2)
+                    Dim stClock As strucClockSetupInfo = ClockSetupInfo(enumClock.CLOCK_WORLD2)
+                    With stClock
                         .Description = cboWorldTime2.Text
                     End With
+                    ClockSetupInfo(enumClock.CLOCK_WORLD2) = stClock
                 Case Is = "cboWorldTime3"
-                    With ClockSetupInfo(enumClock.CLOCK_WORLD3)
+                    Dim stClock As strucClockSetupInfo = ClockSetupInfo(enumClock.CLOCK_WORLD3)
+                    With stClock
                         .Description = cboWorldTime3.Text
                     End With
+                    ClockSetupInfo(enumClock.CLOCK_WORLD3) = stClock
             End Select
             SetupChanged = True
         End If
@@ -191,93 +199,123 @@ Partial Public Class frmSetup
             Select Case strSender
                 Case Is = "rbLocalHidden"
                     If rbLocalHidden.Checked Then
-                        With ClockSetupInfo(enumClock.CLOCK_LOCAL)
+                        Dim stClock As strucClockSetupInfo = ClockSetupInfo(enumClock.CLOCK_LOCAL)
+                        With stClock
                             .DisplayType = enumDisplayType.DISPLAY_HIDDEN
                         End With
+                        ClockSetupInfo(enumClock.CLOCK_LOCAL) = stClock
                     End If
                 Case Is = "rbLocal12Hour"
                     If rbLocal12Hour.Checked Then
-                        With ClockSetupInfo(enumClock.CLOCK_LOCAL)
+                        Dim stClock As strucClockSetupInfo = ClockSetupInfo(enumClock.CLOCK_LOCAL)
+                        With stClock
                             .DisplayType = enumDisplayType.DISPLAY_12HOUR
                         End With
+                        ClockSetupInfo(enumClock.CLOCK_LOCAL) = stClock
                     End If
                 Case Is = "rbLocal24Hour"
                     If rbLocal24Hour.Checked Then
-                        With ClockSetupInfo(enumClock.CLOCK_LOCAL)
+                        Dim stClock As strucClockSetupInfo = ClockSetupInfo(enumClock.CLOCK_LOCAL)
+                        With stClock
                             .DisplayType = enumDisplayType.DISPLAY_24HOUR
                         End With
+                        ClockSetupInfo(enumClock.CLOCK_LOCAL) = stClock
                     End If
                 Case Is = "rbUTCHidden"
                     If rbUTCHidden.Checked Then
-                        With ClockSetupInfo(enumClock.CLOCK_UTC)
+                        Dim stClock As strucClockSetupInfo = ClockSetupInfo(enumClock.CLOCK_UTC)
+                        With stClock
                             .DisplayType = enumDisplayType.DISPLAY_HIDDEN
                         End With
+                        ClockSetupInfo(enumClock.CLOCK_UTC) = stClock
                     End If
                 Case Is = "rbUTC12Hour"
                     If rbUTC12Hour.Checked Then
-                        With ClockSetupInfo(enumClock.CLOCK_UTC)
+                        Dim stClock As strucClockSetupInfo = ClockSetupInfo(enumClock.CLOCK_UTC)
+                        With stClock
                             .DisplayType = enumDisplayType.DISPLAY_12HOUR
                         End With
+                        ClockSetupInfo(enumClock.CLOCK_UTC) = stClock
                     End If
                 Case Is = "rbUTC24Hour"
                     If rbUTC24Hour.Checked Then
-                        With ClockSetupInfo(enumClock.CLOCK_UTC)
+                        Dim stClock As strucClockSetupInfo = ClockSetupInfo(enumClock.CLOCK_UTC)
+                        With stClock
                             .DisplayType = enumDisplayType.DISPLAY_24HOUR
                         End With
+                        ClockSetupInfo(enumClock.CLOCK_UTC) = stClock
                     End If
                 Case Is = "rbWorld1Hidden"
                     If rbWorld1Hidden.Checked Then
-                        With ClockSetupInfo(enumClock.CLOCK_WORLD1)
+                        Dim stClock As strucClockSetupInfo = ClockSetupInfo(enumClock.CLOCK_WORLD1)
+                        With stClock
                             .DisplayType = enumDisplayType.DISPLAY_HIDDEN
                         End With
+                        ClockSetupInfo(enumClock.CLOCK_WORLD1) = stClock
                     End If
                 Case Is = "rbWorld1_12Hour"
                     If rbWorld1_12Hour.Checked Then
-                        With ClockSetupInfo(enumClock.CLOCK_WORLD1)
+                        Dim stClock As strucClockSetupInfo = ClockSetupInfo(enumClock.CLOCK_WORLD1)
+                        With stClock
                             .DisplayType = enumDisplayType.DISPLAY_12HOUR
                         End With
+                        ClockSetupInfo(enumClock.CLOCK_WORLD1) = stClock
                     End If
                 Case Is = "rbWorld1_24Hour"
                     If rbWorld1_24Hour.Checked Then
-                        With ClockSetupInfo(enumClock.CLOCK_WORLD1)
+                        Dim stClock As strucClockSetupInfo = ClockSetupInfo(enumClock.CLOCK_WORLD1)
+                        With stClock
                             .DisplayType = enumDisplayType.DISPLAY_24HOUR
                         End With
+                        ClockSetupInfo(enumClock.CLOCK_WORLD1) = stClock
                     End If
                 Case Is = "rbWorld2Hidden"
                     If rbWorld2Hidden.Checked Then
-                        With ClockSetupInfo(enumClock.CLOCK_WORLD2)
+                        Dim stClock As strucClockSetupInfo = ClockSetupInfo(enumClock.CLOCK_WORLD2)
+                        With stClock
                             .DisplayType = enumDisplayType.DISPLAY_HIDDEN
                         End With
+                        ClockSetupInfo(enumClock.CLOCK_WORLD2) = stClock
                     End If
                 Case Is = "rbWorld2_12Hour"
                     If rbWorld2_12Hour.Checked Then
-                        With ClockSetupInfo(enumClock.CLOCK_WORLD2)
+                        Dim stClock As strucClockSetupInfo = ClockSetupInfo(enumClock.CLOCK_WORLD2)
+                        With stClock
                             .DisplayType = enumDisplayType.DISPLAY_12HOUR
                         End With
+                        ClockSetupInfo(enumClock.CLOCK_WORLD2) = stClock
                     End If
                 Case Is = "rbWorld2_24Hour"
                     If rbWorld2_24Hour.Checked Then
-                        With ClockSetupInfo(enumClock.CLOCK_WORLD2)
+                        Dim stClock As strucClockSetupInfo = ClockSetupInfo(enumClock.CLOCK_WORLD2)
+                        With stClock
                             .DisplayType = enumDisplayType.DISPLAY_24HOUR
                         End With
+                        ClockSetupInfo(enumClock.CLOCK_WORLD2) = stClock
                     End If
                 Case Is = "rbWorld3Hidden"
                     If rbWorld3Hidden.Checked Then
-                        With ClockSetupInfo(enumClock.CLOCK_WORLD3)
+                        Dim stClock As strucClockSetupInfo = ClockSetupInfo(enumClock.CLOCK_WORLD3)
+                        With stClock
                             .DisplayType = enumDisplayType.DISPLAY_HIDDEN
                         End With
+                        ClockSetupInfo(enumClock.CLOCK_WORLD3) = stClock
                     End If
                 Case Is = "rbWorld3_12Hour"
                     If rbWorld3_12Hour.Checked Then
-                        With ClockSetupInfo(enumClock.CLOCK_WORLD3)
+                        Dim stClock As strucClockSetupInfo = ClockSetupInfo(enumClock.CLOCK_WORLD3)
+                        With stClock
                             .DisplayType = enumDisplayType.DISPLAY_12HOUR
                         End With
+                        ClockSetupInfo(enumClock.CLOCK_WORLD3) = stClock
                     End If
                 Case Is = "rbWorld3_24Hour"
                     If rbWorld3_24Hour.Checked Then
-                        With ClockSetupInfo(enumClock.CLOCK_WORLD3)
+                        Dim stClock As strucClockSetupInfo = ClockSetupInfo(enumClock.CLOCK_WORLD3)
+                        With stClock
                             .DisplayType = enumDisplayType.DISPLAY_24HOUR
                         End With
+                        ClockSetupInfo(enumClock.CLOCK_WORLD3) = stClock
                     End If
             End Select
 

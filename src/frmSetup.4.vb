@@ -23,11 +23,11 @@ Partial Public Class frmSetup
 
         Select Case DisplayArrangement
             ' A value that matches none of the three cases leaves the buttons as they were.
-            Case enumDisplayArrangement.DISPLAY_HORIZONTAL
+            Case enumDisplayArrangement.ARRANGE_HORIZONTAL
                 rbHorizontal.Checked = True
-            Case enumDisplayArrangement.DISPLAY_VERTICAL
+            Case enumDisplayArrangement.ARRANGE_VERTICAL
                 rbVertical.Checked = True
-            Case enumDisplayArrangement.DISPLAY_SINGLE
+            Case enumDisplayArrangement.ARRANGE_SINGLE
                 rbSingle.Checked = True
         End Select
 
@@ -229,11 +229,11 @@ Partial Public Class frmSetup
         txtTimerMessage.Text = TimerMessage
 
         Select Case DisplayArrangement
-            Case enumDisplayArrangement.DISPLAY_HORIZONTAL
+            Case enumDisplayArrangement.ARRANGE_HORIZONTAL
                 rbHorizontal.Checked = True
-            Case enumDisplayArrangement.DISPLAY_VERTICAL
+            Case enumDisplayArrangement.ARRANGE_VERTICAL
                 rbVertical.Checked = True
-            Case enumDisplayArrangement.DISPLAY_SINGLE
+            Case enumDisplayArrangement.ARRANGE_SINGLE
                 rbSingle.Checked = True
         End Select
 

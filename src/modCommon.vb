@@ -635,6 +635,11 @@ Module modCommon
 
     End Function
 
+    Public Sub InitASCII()
+        'This procedure is called first at start-up; nothing in this program needs an ASCII table set up.
+
+    End Sub
+
     Public Function IsLowerCase(ByRef xChar As String) As Boolean
         'This function returns TRUE if xChar is a lower case character.
 

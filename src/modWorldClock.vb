@@ -791,7 +791,7 @@ Module modWorldClock
             dtAlarms = New DataTable("Alarms")
             If AddDataColumn(dtAlarms, "AlarmID", GetType(Byte).ToString, False, 0, ErrMsg) = False Then Throw New ApplicationException(ErrMsg)
             If AddDataColumn(dtAlarms, "AlarmType", GetType(Byte).ToString, False, 0, ErrMsg) = False Then Throw New ApplicationException(ErrMsg)
-            If AddDataColumn(dtAlarms, "AlarmTime", GetType(TimeSpan).ToString, False, New TimeSpan(0, 0, 0), ErrMsg) = False Then Throw New ApplicationException(ErrMsg)
+            If AddDataColumn(dtAlarms, "AlarmTime", GetType(String).ToString, False, New TimeSpan(0, 0, 0).ToString("c"), ErrMsg) = False Then Throw New ApplicationException(ErrMsg)
             If AddDataColumn(dtAlarms, "AlarmDays", GetType(String).ToString, False, "", ErrMsg) = False Then Throw New ApplicationException(ErrMsg)
             If AddDataColumn(dtAlarms, "ClockID", GetType(Byte).ToString, False, 0, ErrMsg) = False Then Throw New ApplicationException(ErrMsg)
 
@@ -889,7 +889,7 @@ Module modWorldClock
                 Dim drAlarms As DataRow = dtAlarms.NewRow
                 drAlarms("AlarmID") = Nr
                 drAlarms("AlarmType") = enumAlarmType.ALARM_OFF
-                drAlarms("AlarmTime") = New TimeSpan(0, 0, 0)
+                drAlarms("AlarmTime") = New TimeSpan(0, 0, 0).ToString("c")
                 drAlarms("AlarmDays") = ""
                 drAlarms("ClockID") = 0
                 dtAlarms.Rows.Add(drAlarms)
