@@ -271,10 +271,14 @@ Module modTimeZones
         dtmStandardDateTime = dtmStandardDateTime.AddMinutes(TZ.StandardDate.wMinute)
         dtmStandardDateTime = dtmStandardDateTime.AddSeconds(TZ.StandardDate.wSecond)
 
-        ' True only when the shifted time falls between the daylight transition and the
-        ' standard transition of the same year. Milliseconds are not added to either
-        ' transition.
-        Return (dtmCurrentDateTime >= dtmDaylightDateTime And dtmCurrentDateTime < dtmStandardDateTime)
+        ' True when the shifted time falls from the daylight transition up to the standard
+        ' transition; where daylight time spans the new year (southern hemisphere), it runs from
+        ' the daylight transition to the year's end and from its start to the standard
+        ' transition. Milliseconds are not added to either transition.
+        If dtmDaylightDateTime < dtmStandardDateTime Then
+            Return (dtmCurrentDateTime >= dtmDaylightDateTime And dtmCurrentDateTime < dtmStandardDateTime)
+        End If
+        Return (dtmCurrentDateTime >= dtmDaylightDateTime Or dtmCurrentDateTime < dtmStandardDateTime)
 
     End Function
 

@@ -876,8 +876,8 @@ Module modWorldClock
 
                 End Select
                 drClocks("Description") = "" 'Description
-                drClocks("NameColor") = 0
-                drClocks("TimeColor") = 0
+                drClocks("NameColor") = Color.Black.ToArgb
+                drClocks("TimeColor") = Color.Black.ToArgb
                 ' Color.FromArgb(-1) in the getter yields opaque white, matching the Color.White
                 ' fallback.
                 drClocks("BackColor") = -1

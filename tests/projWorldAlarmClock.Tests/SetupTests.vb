@@ -11,6 +11,9 @@ Public Class SetupTests
         Assert.Equal(2, CInt(NrClocks()))
         Assert.Equal(enumDisplayArrangement.ARRANGE_HORIZONTAL, DisplayArrangement)
         Assert.Equal(New Size(184 * 2 + 2, 44), GetClockDisplaySize(ClockSize, DisplayArrangement, NrClocks()))
+        Assert.Equal(Color.Black.ToArgb(), ClockSetupInfo(enumClock.CLOCK_LOCAL).NameColor.ToArgb())
+        Assert.Equal(Color.Black.ToArgb(), ClockSetupInfo(enumClock.CLOCK_UTC).TimeColor.ToArgb())
+        Assert.Equal(TimeSpan.Zero, AlarmInfo(0).AlarmTime)
     End Sub
 
     <Fact>
@@ -23,7 +26,7 @@ Public Class SetupTests
         Setup.rbLocalHidden.PerformClick()
         Setup.Close()
 
-        Assert.Equal("(UTC) Test Zone", ClockSetupInfo(enumClock.CLOCK_WORLD1).Description)
+        Assert.Equal(Setup.cboWorldTime1.Items(0), ClockSetupInfo(enumClock.CLOCK_WORLD1).Description)
         Assert.Equal(enumDisplayType.DISPLAY_24HOUR, ClockSetupInfo(enumClock.CLOCK_WORLD1).DisplayType)
         Assert.Equal(enumDisplayType.DISPLAY_HIDDEN, ClockSetupInfo(enumClock.CLOCK_LOCAL).DisplayType)
     End Sub
