@@ -292,7 +292,8 @@ Partial Public Class frmSetup
 
 #Region "EVENT PROCEDURES - ALARMS"
 
-    Private Sub cboAlarm1Clock_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboAlarm1Clock.SelectedIndexChanged
+    Private Sub cboAlarm1Clock_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboAlarm1Clock.SelectedIndexChanged, cboAlarm2Clock.SelectedIndexChanged, _
+            cboAlarm3Clock.SelectedIndexChanged, cboAlarm4Clock.SelectedIndexChanged, cboAlarm5Clock.SelectedIndexChanged
         'alarm clock time zone changed
         If Not InitializingDisplay Then
             ' The branches are tested from 1 to 5 in order, so the alarm number must be the only
@@ -359,6 +360,39 @@ Partial Public Class frmSetup
             ElseIf sender.Name Like "*5*" Then
                 Dim stAlarm As strucAlarmDef = AlarmInfo(4)
                 stAlarm.AlarmType = CType(sender.SelectedIndex, enumAlarmType)
+                AlarmInfo(4) = stAlarm
+            End If
+
+            SetupChanged = True
+        End If
+
+    End Sub
+
+    Private Sub dtAlarmTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtAlarm1Time.ValueChanged, dtAlarm2Time.ValueChanged, _
+            dtAlarm3Time.ValueChanged, dtAlarm4Time.ValueChanged, dtAlarm5Time.ValueChanged
+        'alarm time changed
+        If Not InitializingDisplay Then
+            ' Only the picker's time of day is stored; its date is the fixed one set in
+            ' InitializeDisplay.
+            If sender.Name Like "*1*" Then
+                Dim stAlarm As strucAlarmDef = AlarmInfo(0)
+                stAlarm.AlarmTime = sender.Value.TimeOfDay
+                AlarmInfo(0) = stAlarm
+            ElseIf sender.Name Like "*2*" Then
+                Dim stAlarm As strucAlarmDef = AlarmInfo(1)
+                stAlarm.AlarmTime = sender.Value.TimeOfDay
+                AlarmInfo(1) = stAlarm
+            ElseIf sender.Name Like "*3*" Then
+                Dim stAlarm As strucAlarmDef = AlarmInfo(2)
+                stAlarm.AlarmTime = sender.Value.TimeOfDay
+                AlarmInfo(2) = stAlarm
+            ElseIf sender.Name Like "*4*" Then
+                Dim stAlarm As strucAlarmDef = AlarmInfo(3)
+                stAlarm.AlarmTime = sender.Value.TimeOfDay
+                AlarmInfo(3) = stAlarm
+            ElseIf sender.Name Like "*5*" Then
+                Dim stAlarm As strucAlarmDef = AlarmInfo(4)
+                stAlarm.AlarmTime = sender.Value.TimeOfDay
                 AlarmInfo(4) = stAlarm
             End If
 

@@ -13,7 +13,7 @@ Partial Public Class frmSetup
     Friend WithEvents boxDisplay As System.Windows.Forms.GroupBox
 
     Private SetupChanged As Boolean
-    Private InitializingDisplay As Boolean
+    Private InitializingDisplay As Boolean = True   'Until InitializeDisplay has run: the designer sets the time pickers
 
     ''' <summary>
     ''' InitializeComponent must run before the world time lists are touched, because it creates the

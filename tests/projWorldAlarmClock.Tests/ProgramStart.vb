@@ -29,6 +29,24 @@ Public Module ProgramStart
         Target.GetType().GetMethod(Name, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Target, Args)
     End Sub
 
+    Public Function OpenSetup() As frmSetup
+        EnsureStarted()
+        OpenSetup = Global.projWorldAlarmClock.My.MyProject.Forms.frmSetup
+        OpenSetup.Show()
+    End Function
+
+    ''' <summary>
+    ''' Runs Action once the modal window that the next call opens is up, as a user would.
+    ''' </summary>
+    Public Sub InTheNextModal(ByVal Action As Action)
+        Dim Later As New Timer With {.Interval = 300}
+        AddHandler Later.Tick, Sub()
+                                   Later.Stop()
+                                   Action()
+                               End Sub
+        Later.Start()
+    End Sub
+
     Public Sub TickClock()
         CallPrivate(Clock, "tmrClock_Tick", Clock, EventArgs.Empty)
     End Sub

@@ -18,9 +18,7 @@ Public Class SetupTests
 
     <Fact>
     Public Sub Setup_WorldClockZoneAndDisplayType_AreStored()
-        EnsureStarted()
-        Dim Setup As frmSetup = Global.projWorldAlarmClock.My.MyProject.Forms.frmSetup
-        Setup.Show()
+        Dim Setup As frmSetup = OpenSetup()
         Setup.cboWorldTime1.SelectedIndex = 0
         Setup.rbWorld1_24Hour.PerformClick()
         Setup.rbLocalHidden.PerformClick()
@@ -32,16 +30,97 @@ Public Class SetupTests
     End Sub
 
     <Fact>
-    Public Sub Setup_AlarmDayBoxes_StoreTheAlarmsDays()
-        EnsureStarted()
-        Dim Setup As frmSetup = Global.projWorldAlarmClock.My.MyProject.Forms.frmSetup
-        Setup.Show()
-        Setup.chkAlarm2Mon.Checked = True
-        Setup.chkAlarm2Fri.Checked = True
+    Public Sub Setup_AlarmsTypeTimeClockAndDays_LandInThatAlarmOnly()
+        Dim Setup As frmSetup = OpenSetup()
+        Dim Others() As strucAlarmDef = {AlarmInfo(0), AlarmInfo(1), AlarmInfo(3), AlarmInfo(4)}
+        Setup.cboAlarm3Type.SelectedIndex = enumAlarmType.ALARM_REPEAT
+        Setup.dtAlarm3Time.Value = New DateTime(1900, 1, 1, 14, 30, 0)
+        Setup.cboAlarm3Clock.SelectedIndex = enumClock.CLOCK_WORLD3
+        Setup.chkAlarm3Mon.Checked = True
+        Setup.chkAlarm3Fri.Checked = True
         Setup.Close()
 
-        Assert.Equal("Mon|Fri", AlarmInfo(1).AlarmDays)
-        Assert.Equal("", AlarmInfo(0).AlarmDays)
+        Assert.Equal(enumAlarmType.ALARM_REPEAT, AlarmInfo(2).AlarmType)
+        Assert.Equal(New TimeSpan(14, 30, 0), AlarmInfo(2).AlarmTime)
+        Assert.Equal(enumClock.CLOCK_WORLD3, AlarmInfo(2).ClockNr)
+        Assert.Equal("Mon|Fri", AlarmInfo(2).AlarmDays)
+        Assert.Equal(Others, {AlarmInfo(0), AlarmInfo(1), AlarmInfo(3), AlarmInfo(4)})
+    End Sub
+
+    <Fact>
+    Public Sub Setup_MainDisplaySettings_LandInTheirProperties()
+        Dim Setup As frmSetup = OpenSetup()
+        Setup.tbClockSize.Value = enumClockSize.MEDIUM_CLOCK
+        CallPrivate(Setup, "tbClockSize_Scroll", Setup.tbClockSize, EventArgs.Empty)
+        Setup.tbScrollDelay.Value = 7
+        CallPrivate(Setup, "tbScrollDelay_Scroll", Setup.tbScrollDelay, EventArgs.Empty)
+        Setup.rbVertical.Checked = True
+        Setup.chkClockAlwaysOnTop.Checked = Not ClockAlwaysOnTop
+        Dim OnTop As Boolean = Setup.chkClockAlwaysOnTop.Checked
+        Setup.Close()
+
+        Assert.Equal(enumClockSize.MEDIUM_CLOCK, ClockSize)
+        Assert.Equal(7, ScrollDelay)
+        Assert.Equal(enumDisplayArrangement.ARRANGE_VERTICAL, DisplayArrangement)
+        Assert.Equal(OnTop, ClockAlwaysOnTop)
+    End Sub
+
+    <Fact>
+    Public Sub Setup_CountdownTimerSettings_LandInTheirProperties()
+        Dim Setup As frmSetup = OpenSetup()
+        Setup.udTimerHours.Value = 1
+        Setup.udTimerMinutes.Value = 20
+        Setup.udTimerSeconds.Value = 5
+        Setup.udWarningMinutes.Value = 3
+        Setup.udWarningSeconds.Value = 30
+        Setup.tbTimerSize.Value = enumTimerSize.LARGE_TIMER
+        CallPrivate(Setup, "tbTimerSize_Scroll", Setup.tbTimerSize, EventArgs.Empty)
+        Setup.txtTimerMessage.Text = "Stand up"
+        Setup.chkActivateTimer.Checked = Not TimerEnabled
+        Setup.chkAudibleAlarm.Checked = Not AudibleAlarm
+        Setup.chkTimerAlwaysOnTop.Checked = Not TimerAlwaysOnTop
+        Dim Ticked() As Boolean = {Setup.chkActivateTimer.Checked, Setup.chkAudibleAlarm.Checked, Setup.chkTimerAlwaysOnTop.Checked}
+        Setup.Close()
+
+        Assert.Equal(New TimeSpan(1, 20, 5), TimerLength)
+        Assert.Equal(New TimeSpan(0, 3, 30), WarningTime)
+        Assert.Equal(enumTimerSize.LARGE_TIMER, TimerSize)
+        Assert.Equal("Stand up", TimerMessage)
+        Assert.Equal(Ticked, {TimerEnabled, AudibleAlarm, TimerAlwaysOnTop})
+    End Sub
+
+    <Fact>
+    Public Sub PositionWindow_StoresWhereItWasWhenClosed_ForClockAndTimer()
+        Dim Setup As frmSetup = OpenSetup()
+        For Each Button As Button In {Setup.btnClockPosition, Setup.btnTimerPosition}
+            InTheNextModal(Sub()
+                               Dim Position As frmPosition = Global.projWorldAlarmClock.My.MyProject.Forms.frmPosition
+                               Position.Location = New Point(If(Position.IsClock, 120, 240), 45)
+                               Position.Close()
+                           End Sub)
+            CallPrivate(Button, "OnClick", EventArgs.Empty)
+        Next
+        Setup.Close()
+
+        Assert.Equal(New Point(120, 45), ClockPosition)
+        Assert.Equal(New Point(240, 45), TimerPosition)
+    End Sub
+
+    <Fact>
+    Public Sub ColorPicker_ChoiceLandsInTheClocksColours()
+        Dim Setup As frmSetup = OpenSetup()
+        Dim Chosen As Color
+        InTheNextModal(Sub()
+                           Dim Picker As dlgColorPicker = Global.projWorldAlarmClock.My.MyProject.Forms.dlgColorPicker
+                           Dim Swatch As Control = Picker.Controls("lblBox05")
+                           Chosen = Swatch.BackColor
+                           CallPrivate(Swatch, "OnClick", EventArgs.Empty)
+                           Picker.btnOK.PerformClick()
+                       End Sub)
+        CallPrivate(Setup.lblWorld2NameColor, "OnClick", EventArgs.Empty)
+        Setup.Close()
+
+        Assert.Equal(Chosen.ToArgb(), ClockSetupInfo(enumClock.CLOCK_WORLD2).NameColor.ToArgb())
     End Sub
 
 End Class
