@@ -11,11 +11,8 @@ Public Class ClockTests
     <Fact>
     Public Sub WorldClock_ShowsItsZonesTimeAndName_WithAndWithoutDaylightTime()
         EnsureStarted()
-        Dim InDaylight As TimeZoneInfo = {"Europe/Berlin", "Australia/Sydney"}.Select(AddressOf TimeZoneInfo.FindSystemTimeZoneById) _
-            .First(Function(z) z.IsDaylightSavingTime(DateTime.UtcNow))
-        For Each Zone As TimeZoneInfo In {TimeZoneInfo.FindSystemTimeZoneById("Asia/Tokyo"), InDaylight}
-            Dim Setup As frmSetup = Global.projWorldAlarmClock.My.MyProject.Forms.frmSetup
-            Setup.Show()
+        For Each Zone As TimeZoneInfo In {"Asia/Tokyo", "Europe/Berlin", "Australia/Sydney"}.Select(AddressOf TimeZoneInfo.FindSystemTimeZoneById)
+            Dim Setup As frmSetup = OpenSetup()
             Setup.cboWorldTime1.SelectedIndex = Setup.cboWorldTime1.FindStringExact( _
                 Setup.cboWorldTime1.Items.Cast(Of String)().Single(Function(d) d.EndsWith(") " & Zone.Id)))
             Setup.rbWorld1_24Hour.PerformClick()
@@ -26,7 +23,7 @@ Public Class ClockTests
             Dim Expected As DateTime = TimeZoneInfo.ConvertTimeFromUtc(DateTime.UtcNow, Zone)
             Dim Shown As DateTime = DateTime.ParseExact(Clock.lblWorld1Time.Text, "dd-MMM-yyyy HH:mm:ss", Globalization.CultureInfo.CurrentCulture)
             Assert.InRange((Expected - Shown).TotalSeconds, -2, 2)
-            Assert.Equal(If(Zone Is InDaylight, Zone.DaylightName, Zone.StandardName), Clock.lblWorld1Name.Text)
+            Assert.Equal(If(Zone.IsDaylightSavingTime(DateTime.UtcNow), Zone.DaylightName, Zone.StandardName), Clock.lblWorld1Name.Text)
         Next
     End Sub
 
@@ -104,9 +101,11 @@ Public Class ClockTests
     End Sub
 
     <Fact>
-    Public Sub Alarm_NotSetForToday_StaysQuiet()
+    Public Sub Alarm_NotSetForToday_OrOff_StaysQuiet()
         EnsureStarted()
         SetAlarm(2, enumAlarmType.ALARM_REPEAT, Strings.Left(Today.AddDays(1).DayOfWeek.ToString(), 3))
+        Assert.Empty(TickForASecond())
+        SetAlarm(2, enumAlarmType.ALARM_OFF, Today3)
         Assert.Empty(TickForASecond())
         Assert.False(AlarmStatus(2).AlarmIsActive)
     End Sub

@@ -17,6 +17,14 @@ Public Class SetupTests
     End Sub
 
     <Fact>
+    Public Sub MissingSetupFile_IsReportedNotLoaded()
+        Dim ErrMsg As String = ""
+        Dim ds As DataSet = Nothing
+        Assert.False(LoadXMLdata(IO.Path.GetTempPath() & Guid.NewGuid().ToString("N") & ".xml", ds, Nothing, ErrMsg))
+        Assert.Contains("not found", ErrMsg)
+    End Sub
+
+    <Fact>
     Public Sub Setup_WorldClockZoneAndDisplayType_AreStored()
         Dim Setup As frmSetup = OpenSetup()
         Setup.cboWorldTime1.SelectedIndex = 0
