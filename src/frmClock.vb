@@ -328,26 +328,22 @@ Public Class frmClock
             End If
 
             If AlarmStatus(SoundNr).AlarmIsActive Then
-                If AlarmStatus(SoundNr).AlarmIsReset Then
-                    'Stopped by the user: the kept colours come back, and the alarm stays quiet until re-armed on a later day
-                    AlarmStatus(SoundNr).AlarmIsActive = False
+                If Not AlarmStatus(SoundNr).AlarmIsReset And ClockTimes(ClockNr).Second Mod 2 = 0 Then
+                    TimeZoneNameColor(ClockNr) = Color.Yellow
+                    TimeZoneTimeColor(ClockNr) = Color.Yellow
+                    TimeZoneBackColor(ClockNr) = Color.Red
+                Else
+                    'The kept colours: every other second, and for good once the user has stopped the alarm
                     TimeZoneNameColor(ClockNr) = saveNameColor
                     TimeZoneTimeColor(ClockNr) = saveTimeColor
                     TimeZoneBackColor(ClockNr) = saveBackColor
-                Else
-                    If ClockTimes(ClockNr).Second Mod 2 = 0 Then
-                        TimeZoneNameColor(ClockNr) = Color.Yellow
-                        TimeZoneTimeColor(ClockNr) = Color.Yellow
-                        TimeZoneBackColor(ClockNr) = Color.Red
-                    Else
-                        TimeZoneNameColor(ClockNr) = saveNameColor
-                        TimeZoneTimeColor(ClockNr) = saveTimeColor
-                        TimeZoneBackColor(ClockNr) = saveBackColor
-                    End If
-                    If Alarm.AlarmType = enumAlarmType.ALARM_REPEAT And (Now - propAlarmTime).TotalSeconds >= 1 Then
-                        propAlarmTime = Now
-                        PlaySoundFile(Application.StartupPath & "\alarm.wav")
-                    End If
+                End If
+                If AlarmStatus(SoundNr).AlarmIsReset Then
+                    'Quiet until the tick re-arms it on a later day
+                    AlarmStatus(SoundNr).AlarmIsActive = False
+                ElseIf Alarm.AlarmType = enumAlarmType.ALARM_REPEAT And (Now - propAlarmTime).TotalSeconds >= 1 Then
+                    propAlarmTime = Now
+                    PlaySoundFile(Application.StartupPath & "\alarm.wav")
                 End If
             End If
         Next

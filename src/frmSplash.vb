@@ -1,5 +1,7 @@
 Public Class frmSplash
 
+    Private DisplaySeconds As Single
+
     ''' <summary>
     ''' Shows the program's name, version, credit and copyright for the given seconds, on top when
     ''' asked and modal only when asked, and returns once that time is up.
@@ -19,8 +21,6 @@ Public Class frmSplash
             TimeDelay(DisplaySeconds)
         End If
     End Sub
-
-    Private DisplaySeconds As Single
 
     Private Sub frmSplash_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         'A modal splash closes itself when its time is up
