@@ -62,7 +62,7 @@ Public Class dlgColorPicker
             lblBox.BackColor = Color.Transparent
             lblBox.Font = MyFont
             lblBox.Text = GetColorName(clrs(i))
-            maxWidthColumn = Max(maxWidthColumn, lblBox.Width + ColumnOffset)
+            maxWidthColumn = Max(maxWidthColumn, lblBox.PreferredWidth + ColumnOffset)
             AddHandler lblBox.Click, AddressOf lblColor_Click
             Controls.Add(lblBox)
             lblBox = Nothing

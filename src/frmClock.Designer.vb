@@ -257,7 +257,7 @@ Partial Class frmClock
         Me.MinimizeBox = False
         Me.Name = "frmClock"
         Me.ShowInTaskbar = False
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.ToolTip1.SetToolTip(Me, "Right-Click to Change Settings")
         Me.TransparencyKey = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(255, Byte), Integer))
         Me.pnlLocalClock.ResumeLayout(False)

@@ -67,6 +67,10 @@ Partial Public Class frmSetup
                     modCommon.AbortProgram = True
                     modCommon.ExitProgram(False)
                 End If
+                'let the next tick's daily reset arm the alarms from the changed setup data
+                For SoundNr As Integer = 0 To 4
+                    AlarmStatus(SoundNr).StatusResetDate = #1/1/1900#
+                Next
             End If
 
             'process system level information and return to Clock or Timer screen

@@ -267,10 +267,10 @@ Module modCommon
 
     ExitInProgress = True
 
-    ' Close removes the form from OpenForms, so index 0 always refers to the next form still open.
-    Do While Application.OpenForms.Count > 0
-      Application.OpenForms(0).Close()
-    Loop
+    ' Each open form is asked once to close; End below ends the program whichever stay open.
+    For Each OpenForm As Form In New ArrayList(Application.OpenForms)
+      OpenForm.Close()
+    Next
 
     If SaveSettings Then My.Settings.Save()
 

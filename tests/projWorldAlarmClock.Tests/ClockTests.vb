@@ -6,6 +6,7 @@ Public Class ClockTests
         Assert.True(Clock.Visible)
         Assert.Equal(TimeZoneInfo.GetSystemTimeZones().Count, TimeZoneData.Length)
         Assert.Equal("Coordinated Universal Time", Clock.lblUTCname.Text)
+        Assert.Equal(PlacedClockPosition, ClockLocationAtStart)
     End Sub
 
     <Fact>
@@ -85,6 +86,25 @@ Public Class ClockTests
         Assert.Empty(TickForASecond())
         Assert.False(AlarmStatus(0).AlarmIsActive)
         Assert.Equal(Kept, Clock.lblLocalName.BackColor)
+    End Sub
+
+    <Fact>
+    Public Sub Alarm_SetInTheSetupAndSavedWithResume_GoesOffTheSameDay()
+        EnsureStarted()
+        If Now.Second >= 57 Then Threading.Thread.Sleep(4000)
+        TickClock()
+        Dim Setup As frmSetup = OpenSetup()
+        Setup.cboAlarm4Type.SelectedIndex = enumAlarmType.ALARM_SINGLE
+        Setup.dtAlarm4Time.Value = Today.AddHours(Now.Hour).AddMinutes(Now.Minute)
+        Setup.cboAlarm4Clock.SelectedIndex = enumClock.CLOCK_LOCAL
+        CType(Setup.Controls.Find("chkAlarm4" & Today3, True)(0), CheckBox).Checked = True
+        InTheNextModal(Sub() Application.OpenForms.Cast(Of Form)().Last().Controls.OfType(Of Button)().Single(Function(b) b.Text = "Yes").PerformClick())
+        Setup.btnResume.PerformClick()
+
+        Assert.Single(TickForASecond())
+        Assert.True(AlarmStatus(3).AlarmIsActive)
+        ClickLocalClock()
+        TickClock()
     End Sub
 
     <Fact>

@@ -10,6 +10,9 @@ Imports System.Runtime.InteropServices
 ''' </summary>
 Public Module ProgramStart
     Private Started As Boolean
+    ''' <summary>Where the user had placed the clock before this start, and where it opened.</summary>
+    Public ReadOnly PlacedClockPosition As New Point(150, 90)
+    Public ClockLocationAtStart As Point
 
     Public ReadOnly Property Clock As frmClock
         Get
@@ -22,7 +25,13 @@ Public Module ProgramStart
         Started = True
         InitializeProgramInfo(3)
         SetRegistryKeyValue(DonationKeyName, DonationKeyValue, "False")
+        IO.Directory.CreateDirectory(MyDataPath)
+        CreateSetupDataFile(SetupDataFileName())
+        LoadXMLdata(SetupDataFileName(), dsSetup)
+        ClockPosition = PlacedClockPosition
+        SaveXMLdata(SetupDataFileName(), dsSetup)
         Clock.Show()
+        ClockLocationAtStart = Clock.Location
     End Sub
 
     Public Sub CallPrivate(ByVal Target As Object, ByVal Name As String, ByVal ParamArray Args() As Object)

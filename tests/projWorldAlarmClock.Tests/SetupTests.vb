@@ -115,6 +115,21 @@ Public Class SetupTests
     End Sub
 
     <Fact>
+    Public Sub ColorPicker_NamesStayInTheirColumn_AndOkayShowsWhole()
+        Dim Setup As frmSetup = OpenSetup()
+        Dim Picker As dlgColorPicker = Global.projWorldAlarmClock.My.MyProject.Forms.dlgColorPicker
+        InTheNextModal(Sub() Picker.btnCancel.PerformClick())
+        CallPrivate(Setup.lblWorld2NameColor, "OnClick", EventArgs.Empty)
+        Setup.Close()
+
+        For Each Name As Control In Picker.Controls.Cast(Of Control)().Where(Function(c) c.Name Like "lblName*")
+            Dim NextColumn() As Control = Picker.Controls.Find("lblBox" & Format(CInt(Mid(Name.Name, 8)) + 25, "00"), False)
+            If NextColumn.Length > 0 Then Assert.True(Name.Right < NextColumn(0).Left, Name.Text)
+        Next
+        Assert.True(Picker.pnlControls.Right <= Picker.ClientSize.Width)
+    End Sub
+
+    <Fact>
     Public Sub ColorPicker_ChoiceLandsInTheClocksColours()
         Dim Setup As frmSetup = OpenSetup()
         Dim Chosen As Color
