@@ -109,9 +109,9 @@ Public Class frmClock
             AlarmAssign = (AlarmInfo(SoundNr).AlarmType <> enumAlarmType.ALARM_OFF)
             curDay = Strings.Left(Today.DayOfWeek.ToString(), 3)
             AlarmDay = InStr(AlarmInfo(SoundNr).AlarmDays, curDay) > 0
-            ' A clock is re-armed only once per calendar day and never while its alarm is
-            ' sounding; a sounding alarm keeps its state past midnight until it stops being
-            ' active.
+            ' A clock is re-armed once per calendar day, and again after the setup saves changes,
+            ' never while its alarm is sounding; a sounding alarm keeps its state past midnight
+            ' until it stops being active.
             If AlarmStatus(SoundNr).StatusResetDate <> DateAndTime.Today And AlarmStatus(SoundNr).AlarmIsActive = False Then 'reset conditions due to a new day:
                 ' The alarm is armed for today only when its type is not ALARM_OFF and AlarmDays
                 ' contains today's three-letter day, so "MonWedFri" arms it on Wednesday.
