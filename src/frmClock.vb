@@ -561,7 +561,7 @@ Public Class frmClock
     End Sub
 
     Public Sub PlaySoundFile(ByVal filename As String)
-        PlaySound(filename, 0, &H20000)
+        PlaySound(filename, 0, SND_FILENAME Or SND_ASYNC)
     End Sub
 
     Private Sub ScrollClocks()

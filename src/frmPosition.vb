@@ -7,10 +7,9 @@ Public Class frmPosition
     Public Property IsClock As Boolean
 
     ''' <summary>
-    ''' Runs on every activation, so returning to this window resets it to the saved spot and drops
-    ''' any unsaved drag.
+    ''' Runs each time the window opens, so it starts at the saved spot; a drag stays until it closes.
     ''' </summary>
-    Private Sub frmPosition_Activated(sender As Object, e As System.EventArgs) Handles Me.Activated
+    Private Sub frmPosition_Load(sender As Object, e As System.EventArgs) Handles Me.Load
         If IsClock Then
             Me.Size = GetClockDisplaySize(ClockSize, DisplayArrangement, NrClocks())
             Me.Location = ClockPosition

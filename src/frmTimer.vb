@@ -104,7 +104,7 @@ Public Class frmTimer
                     'Sound alarm
                     AlarmSilenced = False
                     btnTimerSilence.Enabled = True
-                    Call PlaySound(Application.StartupPath + "\alarm.wav", 0, 131072)
+                    Call PlaySound(Application.StartupPath + "\alarm.wav", 0, SND_FILENAME Or SND_ASYNC)
                 End If
             Else
                 ' Warning only applies while time remains, because the zero case is handled first.

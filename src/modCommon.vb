@@ -82,7 +82,7 @@ Module modCommon
 
   Public Const SWP_NOMOVE As Short = &H2
   Public Const SWP_NOSIZE As Short = &H1
-  Public Const FLAGS As Boolean = True
+  Public Const FLAGS As Short = SWP_NOMOVE Or SWP_NOSIZE
 
   Public Const HWND_TOPMOST As Short = -1
   Public Const HWND_NOTOPMOST As Short = -2
@@ -208,7 +208,6 @@ Module modCommon
     If Not AbortProgram Then Exit Function
 
     Response = (MsgBox("Are you sure you want to exit the program?", _
-                       MsgBoxStyle.Critical Or _
                        MsgBoxStyle.Question Or _
                        MsgBoxStyle.YesNo, _
                        "Confirm Exit") = MsgBoxResult.No)
@@ -328,6 +327,9 @@ Module modCommon
 
         Case "A" To "Z"
           Digit = CShort(Asc(Result) - Asc("A") + 10)
+
+        Case Else
+          Digit = N
 
       End Select
 
@@ -557,11 +559,11 @@ Module modCommon
     If TestDate = "0" Then Return Date.FromOADate(0)
 
 
-    ' Spaces are removed first so that "3 D" and "3D" parse the same. Each unit word is then
-    ' turned into ",interval|", which leaves pairs of the form "value,interval|". Longer spellings
-    ' are replaced before shorter ones so that, for example, "YEARS" is not broken up by the later
-    ' "Y" rule. Keep that order when adding spellings.
-    TestDate = Replace(TestDate, " ", "")
+    ' Spaces and commas are removed first so that "3 D, 4N" and "3D4N" parse the same. Each unit
+    ' word is then turned into ",interval|", which leaves pairs of the form "value,interval|".
+    ' Longer spellings are replaced before shorter ones so that, for example, "YEARS" is not broken
+    ' up by the later "Y" rule. Keep that order when adding spellings.
+    TestDate = Replace(Replace(TestDate, " ", ""), ",", "")
 
     TestDate = Replace(TestDate, "YEARS", ",yyyy|")
     TestDate = Replace(TestDate, "YEAR", ",yyyy|")
@@ -595,6 +597,8 @@ Module modCommon
     TestDate = Replace(TestDate, "SECS", ",s|")
     TestDate = Replace(TestDate, "SEC", ",s|")
     TestDate = Replace(TestDate, "S", ",s|")
+    ' "N" for minutes comes last, after every spelling that holds an N.
+    TestDate = Replace(TestDate, "N", ",n|")
 
     ' Trailing separators are stripped so that Split does not produce an empty last item. Example:
     ' "3D12H4M" becomes "3,d|12,h|4,n".
@@ -1072,7 +1076,7 @@ Module modCommon
 
     If Topmost Then
 
-      ' FLAGS is a Boolean constant. When converted to the Integer wFlags parameter, it passes -1.
+      ' FLAGS keeps the window's place and size, so only its z-order changes.
       SetTopMostWindow = SetWindowPos(hwnd, HWND_TOPMOST, 0, 0, 0, 0, FLAGS)
 
     Else
@@ -1191,16 +1195,18 @@ Module modCommon
 
       Dim request As WebRequest = WebRequest.Create(WebURL)
 
-      Dim response As WebResponse = request.GetResponse()
+      Using response As WebResponse = request.GetResponse()
 
-      ' A ContentLength of 0 leaves the function with its default False. A length of -1, meaning
-      ' unknown, still counts as available.
-      If response.ContentLength = 0 Then
-        ErrMsg = "Website returned zero bytes."
-        Exit Function
-      End If
+        ' A ContentLength of 0 leaves the function with its default False. A length of -1, meaning
+        ' unknown, still counts as available.
+        If response.ContentLength = 0 Then
+          ErrMsg = "Website returned zero bytes."
+          Exit Function
+        End If
 
-      Return True
+        Return True
+
+      End Using
 
     Catch ex As Exception
 
@@ -1229,9 +1235,9 @@ Module modCommon
 
     Response = True
 
-    ' The directory is everything before the last "\".
+    ' The directory is everything before the last "\", or the current one where there is none.
     LocL = InStrRev(FileName, "\")
-    DirName = Left(FileName, LocL - 1)
+    DirName = If(LocL = 0, ".", Left(FileName, LocL - 1))
 
     ' When CreateDirectory is False, a missing directory only sets ErrMsg. Response stays True, so
     ' the write is still attempted, and its outcome replaces ErrMsg.
@@ -1299,14 +1305,14 @@ Module modCommon
     ReDim MyAddress(0)
     MyAddress(0) = My.Settings.Address1
 
-    ' Address3 is read only when Address2 is empty. In that case it is stored at index 2, and
-    ' index 1 is left as Nothing.
+    ' Each further address line that is set follows the ones before it.
     If My.Settings.Address2 <> "" Then
       ReDim Preserve MyAddress(1)
       MyAddress(1) = My.Settings.Address2
-    ElseIf My.Settings.Address3 <> "" Then
-      ReDim Preserve MyAddress(2)
-      MyAddress(2) = My.Settings.Address3
+    End If
+    If My.Settings.Address3 <> "" Then
+      ReDim Preserve MyAddress(MyAddress.Length)
+      MyAddress(UBound(MyAddress)) = My.Settings.Address3
     End If
 
   End Sub
@@ -1381,6 +1387,7 @@ Module modCommon
     DotPos1 = InStr(AllinOne, ".")
     DotPos2 = InStr(DotPos1 + 1, AllinOne, ".")
     DotPos3 = InStr(DotPos2 + 1, AllinOne, ".")
+    DotPos4 = Len(AllinOne) + 1
 
     Select Case LastDotPos
       Case 1

@@ -68,6 +68,8 @@ Module modTimeZones
             'Loop to get Time zone data from registry:
             For Indx = 0 To lngTimeZoneCount - 1
 
+                ' The key read last, the base key at first, is closed before the next opens.
+                If RKey IsNot Nothing Then RKey.Close()
                 RKey = Registry.LocalMachine.OpenSubKey(BaseKey & arrstrTimeZoneKeyNames(Indx))
 
                 ' The slot is left empty instead of shifting later zones down, so each index
@@ -115,6 +117,7 @@ Module modTimeZones
                 TimeZoneData(Indx).DaylightDate.wMilliseconds = Val("&H" & Right("00" & Hex(byteTZIData(43)), 2) & Right("00" & Hex(byteTZIData(42)), 2))
 
             Next Indx
+            If RKey IsNot Nothing Then RKey.Close()
 
             Return True
 
@@ -174,7 +177,7 @@ Module modTimeZones
         End If
 
         'Determine year of transition into daylight savings time:
-        dtmCurrentDateTime = DateTime.UtcNow.AddMinutes(TZ.StandardBias)
+        dtmCurrentDateTime = DateTime.UtcNow.AddMinutes(-TZ.StandardBias)
         intYear = Year(dtmCurrentDateTime)
         dtmDaylightDateTime = DateSerial(intYear, TZ.DaylightDate.wMonth, 1)
 

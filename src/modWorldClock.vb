@@ -901,7 +901,7 @@ Module modWorldClock
             ds.Tables.Add(dtSetup)
             ds.Tables.Add(dtClocks)
             ds.Tables.Add(dtAlarms)
-            If SaveXMLdata(SetupDataFileName, ds, ErrMsg) = False Then Throw New ApplicationException("CreateSetupDataFile:  " & ErrMsg)
+            If SaveXMLdata(FileName, ds, ErrMsg) = False Then Throw New ApplicationException("CreateSetupDataFile:  " & ErrMsg)
 
             Return True
 
@@ -931,7 +931,7 @@ Module modWorldClock
         Dim szClockSize As strucClockSizeInfo
 
         szClockSize = GetClockSizeInfo(lclSize)
-        Select Case DisplayArrangement
+        Select Case lclArrangement
             Case modWorldClock.enumDisplayArrangement.ARRANGE_HORIZONTAL
                 ' Each clock after the first adds a 2 pixel gap, and there is no gap after the
                 ' last one. For example, three smallest clocks give 3 * (184 + 2) - 2 = 556 wide

@@ -7,6 +7,9 @@ Public Class ClockTests
         Assert.Equal(TimeZoneInfo.GetSystemTimeZones().Count, TimeZoneData.Length)
         Assert.Equal("Coordinated Universal Time", Clock.lblUTCname.Text)
         Assert.Equal(PlacedClockPosition, ClockLocationAtStart)
+        Dim ThreeParts As String = MyVersion
+        InitializeProgramInfo(4)
+        Assert.StartsWith(ThreeParts & ".", MyVersion)
     End Sub
 
     <Fact>
@@ -26,6 +29,13 @@ Public Class ClockTests
             Assert.InRange((Expected - Shown).TotalSeconds, -2, 2)
             Assert.Equal(If(Zone.IsDaylightSavingTime(DateTime.UtcNow), Zone.DaylightName, Zone.StandardName), Clock.lblWorld1Name.Text)
         Next
+
+        'Twelve hours behind UTC, daylight time begins at UTC's wall-clock time of this minute: not yet
+        Dim U As DateTime = DateTime.UtcNow
+        Dim Behind As New strucTimeZoneDef With {.StandardBias = 720, .DaylightBias = 660}
+        Behind.DaylightDate = New strucSystemTime With {.wMonth = U.Month, .wDayOfWeek = U.DayOfWeek, .wDay = (U.Day - 1) \ 7 + 1, .wHour = U.Hour, .wMinute = U.Minute}
+        Behind.StandardDate = New strucSystemTime With {.wMonth = If(U.Month <= 6, 12, 1), .wDay = 1}
+        Assert.False(IsNonLocalDaylightTime(Behind))
     End Sub
 
     ''' <summary>

@@ -5,12 +5,15 @@ Public Class SetupTests
         MyDataPath = IO.Path.GetTempPath() & "defaults" & Guid.NewGuid().ToString("N") & "/"
         IO.Directory.CreateDirectory(MyDataPath)
         Dim ErrMsg As String = ""
+        Assert.True(CreateSetupDataFile(MyDataPath & "other.xml", ErrMsg), ErrMsg)
+        Assert.False(IO.File.Exists(SetupDataFileName()))
         Assert.True(CreateSetupDataFile(SetupDataFileName(), ErrMsg), ErrMsg)
         Assert.True(LoadXMLdata(SetupDataFileName(), dsSetup, Nothing, ErrMsg), ErrMsg)
 
         Assert.Equal(2, CInt(NrClocks()))
         Assert.Equal(enumDisplayArrangement.ARRANGE_HORIZONTAL, DisplayArrangement)
         Assert.Equal(New Size(184 * 2 + 2, 44), GetClockDisplaySize(ClockSize, DisplayArrangement, NrClocks()))
+        Assert.Equal(New Size(184, 44 * 2 + 2), GetClockDisplaySize(ClockSize, enumDisplayArrangement.ARRANGE_VERTICAL, NrClocks()))
         Assert.Equal(Color.Black.ToArgb(), ClockSetupInfo(enumClock.CLOCK_LOCAL).NameColor.ToArgb())
         Assert.Equal(Color.Black.ToArgb(), ClockSetupInfo(enumClock.CLOCK_UTC).TimeColor.ToArgb())
         Assert.Equal(TimeSpan.Zero, AlarmInfo(0).AlarmTime)
@@ -100,10 +103,14 @@ Public Class SetupTests
     <Fact>
     Public Sub PositionWindow_StoresWhereItWasWhenClosed_ForClockAndTimer()
         Dim Setup As frmSetup = OpenSetup()
+        Dim OpenedAs As New List(Of Size)
         For Each Button As Button In {Setup.btnClockPosition, Setup.btnTimerPosition}
             InTheNextModal(Sub()
                                Dim Position As frmPosition = Global.projWorldAlarmClock.My.MyProject.Forms.frmPosition
+                               OpenedAs.Add(Position.Size)
                                Position.Location = New Point(If(Position.IsClock, 120, 240), 45)
+                               'The user goes to another window and comes back before closing this one
+                               CallPrivate(Position, "OnActivated", EventArgs.Empty)
                                Position.Close()
                            End Sub)
             CallPrivate(Button, "OnClick", EventArgs.Empty)
@@ -112,6 +119,8 @@ Public Class SetupTests
 
         Assert.Equal(New Point(120, 45), ClockPosition)
         Assert.Equal(New Point(240, 45), TimerPosition)
+        Dim Timer As strucTimerSizeInfo = GetTimerSizeInfo(TimerSize)
+        Assert.Equal(New Size(Timer.PanelW, Timer.PanelH), OpenedAs(1))
     End Sub
 
     <Fact>
