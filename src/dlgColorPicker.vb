@@ -34,9 +34,8 @@ Public Class dlgColorPicker
         Dim fullHeight As Integer = 0
         Dim secondColumnOffsetX As Integer = 0
         For i As Integer = 0 To clrs.Length - 1
-            Dim e1 As Integer = CInt(i \ RowsPerColumn)
-            Dim t1 As Integer = CInt(i Mod RowsPerColumn)
-            Yoffset = CInt((RowSpacing * t1) + RowOffset)
+            Dim RowNr As Integer = i Mod RowsPerColumn
+            Yoffset = (RowSpacing * RowNr) + RowOffset
             fullHeight = Yoffset
             maxHeight = Max(Yoffset, maxHeight)
 
@@ -44,7 +43,8 @@ Public Class dlgColorPicker
             ' lblColor_Click tells a swatch from a name by the lblBox/lblName prefix.
             lblBox.Name = "lblBox" & Format(i, "00")
             lblBox.AutoSize = False
-            lblBox.Size = New Point(15, 15)
+            lblBox.Size = New Size(BoxSize, BoxSize)
+
             lblBox.Location = New Point(Xoffset, Yoffset)
 
             lblBox.BorderStyle = BorderStyle.FixedSingle
@@ -69,28 +69,28 @@ Public Class dlgColorPicker
 
             ' A column ends after row 24 (0-based) or at the last color. After the loop, Xoffset
             ' is the right edge of all columns.
-            If t1 = RowsPerColumn - 1 Or i = clrs.Length - 1 Then
+            If RowNr = RowsPerColumn - 1 Or i = clrs.Length - 1 Then
                 secondColumnOffsetX = Xoffset
                 Xoffset += BoxSize + 2 + maxWidthColumn + ColumnOffset
                 maxWidthColumn = 0
             End If
         Next
-        ' newWidth is the client height and newHeight the client width, as passed to Size. With
-        ' full columns, the last row's Y is 500, giving 500 + 20 + 20 = 540.
-        Dim newWidth As Integer = maxHeight + RowSpacing + RowOffset
-        Dim newHeight As Integer = Xoffset
+        ' With full columns, the last row's Y is 500, giving a client height of 500 + 20 + 20 =
+        ' 540.
+        Dim newHeight As Integer = maxHeight + RowSpacing + RowOffset
+        Dim newWidth As Integer = Xoffset
         ' secondColumnOffsetX ends as the last column's left edge, so the panel goes under that
         ' column.
         Dim pnlControlsX As Integer = secondColumnOffsetX - 2
-        Dim pnlControlsY As Integer = newWidth - pnlControls.Height - RowOffset - 2
+        Dim pnlControlsY As Integer = newHeight - pnlControls.Height - RowOffset - 2
         ' If the last column reaches into the panel, the form widens by one column and the panel
         ' moves past all columns.
         If pnlControlsY + RowOffset < fullHeight Then
-            newHeight += (Xoffset - secondColumnOffsetX)
+            newWidth += (Xoffset - secondColumnOffsetX)
             pnlControlsX = Xoffset - 2
         End If
 
-        Me.ClientSize = New Size(newHeight, newWidth)
+        Me.ClientSize = New Size(newWidth, newHeight)
         pnlControls.Location = New Point(pnlControlsX, pnlControlsY)
 
         CenterForm(Me)

@@ -16,18 +16,19 @@ Public Class frmClock
     Private Sub frmClock_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             Dim s As String = ""
-            Dim ClockNr As Byte
+            Dim AlarmNr As Byte
             InitASCII()
             InitializeProgramInfo(3) 'Clock time zones form
             DisplayDonationScreen(True, True)
             frmSplash.Display(MyName, MyVersion, "Quality Software by " & vbCrLf & "Example Softworks", MyCopyright, 5, False, True)
-            For ClockNr = 0 To 4
-                AlarmStatus(ClockNr).AlarmEnabled = False
-                AlarmStatus(ClockNr).AlarmIsActive = False
-                AlarmStatus(ClockNr).AlarmIsReset = False
+            For AlarmNr = 0 To 4
+                AlarmStatus(AlarmNr).AlarmEnabled = False
+                AlarmStatus(AlarmNr).AlarmIsActive = False
+                AlarmStatus(AlarmNr).AlarmIsReset = False
                 ' The 1900 date never equals today, so the first tick always runs the daily reset
                 ' and sets AlarmEnabled from the loaded alarm settings.
-                AlarmStatus(ClockNr).StatusResetDate = #1/1/1900#
+                AlarmStatus(AlarmNr).StatusResetDate = #1/1/1900#
+
             Next
             'Get time zone info from registry:
             If Not GetTimeZoneDataFromRegistry(s) Then Throw New ApplicationException(s)
@@ -62,7 +63,7 @@ Public Class frmClock
 
     Private Sub frmClock_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles lblLocalName.MouseUp, pnlLocalClock.MouseUp, lblUTCname.MouseUp, lblLocalTime.MouseUp, lblUTCtime.MouseUp, pnlUTCclock.MouseUp, lblWorld2Name.MouseUp, lblWorld2Time.MouseUp, pnlWorldClock2.MouseUp, lblWorld1Name.MouseUp, lblWorld1Time.MouseUp, lblWorld3Name.MouseUp, lblWorld3Time.MouseUp, pnlWorldClock1.MouseUp, pnlWorldClock3.MouseUp
         Dim ClockNr As enumClock
-        Dim SoundNr As Byte
+        Dim AlarmNr As Byte
 
         Select Case e.Button
             Case MouseButtons.Left
@@ -82,9 +83,9 @@ Public Class frmClock
                 End If
 
                 'If user clicked on a clock with an alarm, reset it:
-                For SoundNr = 0 To 4
-                    If AlarmInfo(SoundNr).ClockNr = ClockNr Then
-                        AlarmStatus(SoundNr).AlarmIsReset = True
+                For AlarmNr = 0 To 4
+                    If AlarmInfo(AlarmNr).ClockNr = ClockNr Then
+                        AlarmStatus(AlarmNr).AlarmIsReset = True
                     End If
                 Next
             Case MouseButtons.Right
@@ -99,26 +100,26 @@ Public Class frmClock
         Dim curDay As String
         Dim AlarmDay As Boolean
         Dim AlarmAssign As Boolean
-        Dim SoundNr As Byte
+        Dim AlarmNr As Byte
 
         ' This is the first three letters of the English DayOfWeek name, such as "Mon" or "Sat",
         ' whatever the user's culture is.
         curDay = Strings.Left(Today.DayOfWeek.ToString(), 3)
 
-        For SoundNr = 0 To 4
-            AlarmAssign = (AlarmInfo(SoundNr).AlarmType <> enumAlarmType.ALARM_OFF)
+        For AlarmNr = 0 To 4
+            AlarmAssign = (AlarmInfo(AlarmNr).AlarmType <> enumAlarmType.ALARM_OFF)
             curDay = Strings.Left(Today.DayOfWeek.ToString(), 3)
-            AlarmDay = InStr(AlarmInfo(SoundNr).AlarmDays, curDay) > 0
+            AlarmDay = InStr(AlarmInfo(AlarmNr).AlarmDays, curDay) > 0
             ' A clock is re-armed once per calendar day, and again after the setup saves changes,
             ' never while its alarm is sounding; a sounding alarm keeps its state past midnight
             ' until it stops being active.
-            If AlarmStatus(SoundNr).StatusResetDate <> DateAndTime.Today And AlarmStatus(SoundNr).AlarmIsActive = False Then 'reset conditions due to a new day:
+            If AlarmStatus(AlarmNr).StatusResetDate <> DateAndTime.Today And AlarmStatus(AlarmNr).AlarmIsActive = False Then 'reset conditions due to a new day:
                 ' The alarm is armed for today only when its type is not ALARM_OFF and AlarmDays
                 ' contains today's three-letter day, so "MonWedFri" arms it on Wednesday.
-                AlarmStatus(SoundNr).AlarmEnabled = (AlarmAssign And AlarmDay)
-                AlarmStatus(SoundNr).AlarmIsActive = False
-                AlarmStatus(SoundNr).AlarmIsReset = False
-                AlarmStatus(SoundNr).StatusResetDate = Now.Date()
+                AlarmStatus(AlarmNr).AlarmEnabled = (AlarmAssign And AlarmDay)
+                AlarmStatus(AlarmNr).AlarmIsActive = False
+                AlarmStatus(AlarmNr).AlarmIsReset = False
+                AlarmStatus(AlarmNr).StatusResetDate = Now.Date()
             End If
         Next
 
@@ -140,16 +141,15 @@ Public Class frmClock
     End Sub
 
     Private Function AuxNow(ByVal ClockNr As enumClock) As DateTime
-        Dim defFrom As strucTimeZoneDef = GetTimeZoneDefinition(ClockSetupInfo(ClockNr).Description)
-        Dim ij As Integer = defFrom.DaylightBias, jk As Integer = defFrom.StandardBias
+        Dim TimeZoneDef As strucTimeZoneDef = GetTimeZoneDefinition(ClockSetupInfo(ClockNr).Description)
         Dim tNow As DateTime = DateTime.UtcNow()
 
         ' Returns UTC minus the zone's bias in minutes, so a bias of -60 gives UtcNow plus one
         ' hour, and a bias of 300 gives UtcNow minus five hours.
-        If IsNonLocalDaylightTime(defFrom) Then
-            Return tNow.AddMinutes(-ij)
+        If IsNonLocalDaylightTime(TimeZoneDef) Then
+            Return tNow.AddMinutes(-TimeZoneDef.DaylightBias)
         Else
-            Return tNow.AddMinutes(-jk)
+            Return tNow.AddMinutes(-TimeZoneDef.StandardBias)
         End If
 
     End Function
@@ -309,17 +309,17 @@ Public Class frmClock
     ''' colours, and the alarm sounds once (Single) or each second (Repeat).
     ''' </summary>
     Private Sub ProcessAlarms()
-        Dim SoundNr As Byte
+        Dim AlarmNr As Byte
         Dim Alarm As strucAlarmDef
         Dim ClockNr As Byte
 
-        For SoundNr = 0 To 4
-            Alarm = AlarmInfo(SoundNr)
+        For AlarmNr = 0 To 4
+            Alarm = AlarmInfo(AlarmNr)
             ClockNr = Alarm.ClockNr
-            If AlarmStatus(SoundNr).AlarmEnabled And Not AlarmStatus(SoundNr).AlarmIsActive And Not AlarmStatus(SoundNr).AlarmIsReset _
+            If AlarmStatus(AlarmNr).AlarmEnabled And Not AlarmStatus(AlarmNr).AlarmIsActive And Not AlarmStatus(AlarmNr).AlarmIsReset _
                     And ClockTimes(ClockNr).Hour = Alarm.AlarmTime.Hours And ClockTimes(ClockNr).Minute = Alarm.AlarmTime.Minutes Then
                 'Alarm goes off: keep the clock's colours and sound it
-                AlarmStatus(SoundNr).AlarmIsActive = True
+                AlarmStatus(AlarmNr).AlarmIsActive = True
                 saveNameColor = TimeZoneNameColor(ClockNr)
                 saveTimeColor = TimeZoneTimeColor(ClockNr)
                 saveBackColor = TimeZoneBackColor(ClockNr)
@@ -327,8 +327,8 @@ Public Class frmClock
                 PlaySoundFile(Application.StartupPath & "\alarm.wav")
             End If
 
-            If AlarmStatus(SoundNr).AlarmIsActive Then
-                If Not AlarmStatus(SoundNr).AlarmIsReset And ClockTimes(ClockNr).Second Mod 2 = 0 Then
+            If AlarmStatus(AlarmNr).AlarmIsActive Then
+                If Not AlarmStatus(AlarmNr).AlarmIsReset And ClockTimes(ClockNr).Second Mod 2 = 0 Then
                     TimeZoneNameColor(ClockNr) = Color.Yellow
                     TimeZoneTimeColor(ClockNr) = Color.Yellow
                     TimeZoneBackColor(ClockNr) = Color.Red
@@ -338,9 +338,9 @@ Public Class frmClock
                     TimeZoneTimeColor(ClockNr) = saveTimeColor
                     TimeZoneBackColor(ClockNr) = saveBackColor
                 End If
-                If AlarmStatus(SoundNr).AlarmIsReset Then
+                If AlarmStatus(AlarmNr).AlarmIsReset Then
                     'Quiet until the tick re-arms it on a later day
-                    AlarmStatus(SoundNr).AlarmIsActive = False
+                    AlarmStatus(AlarmNr).AlarmIsActive = False
                 ElseIf Alarm.AlarmType = enumAlarmType.ALARM_REPEAT And (Now - propAlarmTime).TotalSeconds >= 1 Then
                     propAlarmTime = Now
                     PlaySoundFile(Application.StartupPath & "\alarm.wav")

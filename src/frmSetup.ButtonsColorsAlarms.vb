@@ -68,8 +68,8 @@ Partial Public Class frmSetup
                     modCommon.ExitProgram(False)
                 End If
                 'let the next tick's daily reset arm the alarms from the changed setup data
-                For SoundNr As Integer = 0 To 4
-                    AlarmStatus(SoundNr).StatusResetDate = #1/1/1900#
+                For AlarmNr As Integer = 0 To 4
+                    AlarmStatus(AlarmNr).StatusResetDate = #1/1/1900#
                 Next
             End If
 

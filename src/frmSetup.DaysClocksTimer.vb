@@ -14,21 +14,21 @@ Partial Public Class frmSetup
 
         If Not InitializingDisplay Then
 
-            Dim bytCount As Byte
+            Dim bytAlarmNr As Byte
             Dim strAlarmDay As String
 
             'Determine which alarm # is involved
 
             If sender.Name Like "*1*" Then
-                bytCount = 0
+                bytAlarmNr = 0
             ElseIf sender.Name Like "*2*" Then
-                bytCount = 1
+                bytAlarmNr = 1
             ElseIf sender.Name Like "*3*" Then
-                bytCount = 2
+                bytAlarmNr = 2
             ElseIf sender.Name Like "*4*" Then
-                bytCount = 3
+                bytAlarmNr = 3
             ElseIf sender.Name Like "*5*" Then
-                bytCount = 4
+                bytAlarmNr = 4
             End If
 
             'Build selected alarm day desription for selected alarm
@@ -38,7 +38,7 @@ Partial Public Class frmSetup
             ' Days are always appended Sunday first, whatever box changed. WeekdayName gives the
             ' abbreviated name in the current culture. For example, Fri and Mon checked in an
             ' English culture builds "|Mon|Fri".
-            Select Case bytCount
+            Select Case bytAlarmNr
 
                 Case 0 'Alarm #1
 
@@ -96,11 +96,11 @@ Partial Public Class frmSetup
             If Strings.Left(strAlarmDay, 1) = "|" Then strAlarmDay = Mid$(strAlarmDay, 2)
 
             ' AlarmInfo is indexed from 0, so alarm #n is stored at index n - 1.
-            Dim stAlarm As strucAlarmDef = AlarmInfo(bytCount)
+            Dim stAlarm As strucAlarmDef = AlarmInfo(bytAlarmNr)
             With stAlarm
                 .AlarmDays = strAlarmDay
             End With
-            AlarmInfo(bytCount) = stAlarm
+            AlarmInfo(bytAlarmNr) = stAlarm
 
             SetupChanged = True
 
@@ -189,7 +189,7 @@ Partial Public Class frmSetup
     ''' Uses Click, not CheckedChanged, so each user selection raises this handler once. Setting
     ''' Checked from code does not come through here.
     ''' </summary>
-    Private Sub rbLocal12Hour_Click(sender As System.Object, e As System.EventArgs) Handles rbLocal12Hour.Click, rbLocal24Hour.Click, rbLocalHidden.Click, rbUTC12Hour.Click, rbUTC24Hour.Click, rbUTCHidden.Click, rbWorld1_12Hour.Click, rbWorld1_24Hour.Click, rbWorld1Hidden.Click, rbWorld2_12Hour.Click, rbWorld2_24Hour.Click, rbWorld2Hidden.Click, rbWorld3_12Hour.Click, rbWorld3_24Hour.Click, rbWorld3Hidden.Click
+    Private Sub rbDisplayType_Click(sender As System.Object, e As System.EventArgs) Handles rbLocal12Hour.Click, rbLocal24Hour.Click, rbLocalHidden.Click, rbUTC12Hour.Click, rbUTC24Hour.Click, rbUTCHidden.Click, rbWorld1_12Hour.Click, rbWorld1_24Hour.Click, rbWorld1Hidden.Click, rbWorld2_12Hour.Click, rbWorld2_24Hour.Click, rbWorld2Hidden.Click, rbWorld3_12Hour.Click, rbWorld3_24Hour.Click, rbWorld3Hidden.Click
         'Set display type as it stores on change for all local and universal clocks
         Dim strSender As String
         strSender = sender.name

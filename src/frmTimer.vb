@@ -73,13 +73,14 @@ Public Class frmTimer
 
     Private Sub tmrCountdownTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrCountdownTimer.Tick
         Dim pos As Integer
-        Dim tspCd As New TimeSpan
+        Dim tspRemaining As TimeSpan
+
         Dim msg As String
 
         If TimerRunning Then
             'We have a running countdown
-            tspCd = TimerStartTime + TimerLength - Now()
-            msg = tspCd.ToString
+            tspRemaining = TimerStartTime + TimerLength - Now()
+            msg = tspRemaining.ToString
             'Remove milliseconds
             pos = InStr(msg, ".")
             If pos > 0 Then
@@ -88,7 +89,7 @@ Public Class frmTimer
             lblTimerValue.Text = msg
             ' At or past zero the tick keeps firing while running, so the red display and the
             ' sound repeat on every tick until silenced, reset or stopped.
-            If tspCd <= TimeSpan.Parse("00:00:00", culture) Then
+            If tspRemaining <= TimeSpan.Parse("00:00:00", culture) Then
                 'End of countdown
                 If Len(Trim(TimerMessage)) = 0 Then
                     lblTimerValue.Text = "00:00:00"
@@ -108,7 +109,7 @@ Public Class frmTimer
                 End If
             Else
                 ' Warning only applies while time remains, because the zero case is handled first.
-                If tspCd <= WarningTime Then
+                If tspRemaining <= WarningTime Then
                     'Warning
                     lblTimerValue.Text = msg
                     lblTimerValue.ForeColor = Color.Black

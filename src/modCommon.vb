@@ -301,7 +301,7 @@ Module modCommon
 
     Const StartValue As Integer = -1
 
-    Dim Result, ResultDigit As String
+    Dim DigitChar, Remaining As String
     Dim Digit As Short
     Dim Value As Integer
     Dim Flag As Boolean
@@ -310,23 +310,23 @@ Module modCommon
 
     If N < 2 Or N > 36 Then Exit Function
 
-    ResultDigit = BaseN
+    Remaining = BaseN
 
     Value = 0
 
     Flag = True
 
-    Do While Len(ResultDigit) > 0 And Flag
+    Do While Len(Remaining) > 0 And Flag
 
-      Result = Left(ResultDigit, 1)
+      DigitChar = Left(Remaining, 1)
 
-      Select Case Result
+      Select Case DigitChar
 
         Case "0" To "9"
-          Digit = CShort(Val(Result))
+          Digit = CShort(Val(DigitChar))
 
         Case "A" To "Z"
-          Digit = CShort(Asc(Result) - Asc("A") + 10)
+          Digit = CShort(Asc(DigitChar) - Asc("A") + 10)
 
         Case Else
           Digit = N
@@ -339,7 +339,7 @@ Module modCommon
         Flag = False
       Else
         Value = N * Value + Digit
-        ResultDigit = Mid(ResultDigit, 2)
+        Remaining = Mid(Remaining, 2)
         FromBaseN = Trim(Str(Value))
       End If
 
@@ -540,11 +540,11 @@ Module modCommon
     '  "3D12H4N"
     ' Invalid strings are returned as a date value of zero.
 
-    Dim TestDate, TimePeriod As String
+    Dim TestDate As String
     Dim ItemValues() As String
     Dim N As Short
     Dim UB As Short
-    Dim GetDateString() As String
+    Dim DateItems() As String
 
     TestDate = TimeString
 
@@ -606,9 +606,9 @@ Module modCommon
       TestDate = Left(TestDate, (Len(TestDate) - 1))
     Loop
 
-    GetDateString = Split(TestDate, "|")
+    DateItems = Split(TestDate, "|")
 
-    UB = CShort(UBound(GetDateString))
+    UB = CShort(UBound(DateItems))
 
     'Compute the date relative to the zero date.
     Dim Temp As Date = Date.FromOADate(0)
@@ -617,7 +617,7 @@ Module modCommon
     ' therefore returns the zero date plus 3 days, 12 hours and 4 minutes, and the caller must
     ' apply that offset itself.
     For N = 0 To UB
-      ItemValues = Split(GetDateString(N), ",")
+      ItemValues = Split(DateItems(N), ",")
       Temp = DateAdd(ItemValues(1), Val(ItemValues(0)), Temp)
     Next
 
@@ -1099,25 +1099,25 @@ Module modCommon
     'and returns its representation as a base N number (2-36).
     'Does not handle fractional numbers.
 
-    Dim ResultK As String = "<error>"
+    Dim Result As String = "<error>"
 
     'Check input values.
     If N < 2 Or N > 36 Then
       'Input value for N is not in permitted range. 
-      Return ResultK
+      Return Result
     End If
 
     ' Negative input returns "<error>". Zero never enters the loop below, so it returns an empty
     ' string.
     If Val(Base10) < 0 Then
       'Input value is negative.
-      Return ResultK
+      Return Result
     End If
 
     ' Initialize the string that will eventually contain the result
     ' by setting it equal to the empty string.
 
-    ResultK = ""
+    Result = ""
 
     ' Divide Num (base 10) by N to see if multiple digits are necessary.
     Dim Number As Integer = CInt(Val(Base10))
@@ -1131,28 +1131,29 @@ Module modCommon
       ' 1. Divide Base10 by N, and save the remainder as Ri. Ri is the "next" leftmost digit that will be a part of the base N rightmost string.
       Dim Ri As Short = CShort(Number Mod N)
 
-      ' 2. Assign "Ri" to ResultK in by converting it to its string equivalent. if it is less than ten. In bases greater than ten, you need to represent
+      ' 2. Convert "Ri" to its digit character, DigitChar, if it is less than ten. In bases greater than ten, you need to represent
       '    numbers greater than nine with high "digits", for example, "A" is ten base, "B" is eleven in base ten, etc...
-      Dim Result As String
+      Dim DigitChar As String
       Select Case Ri
         Case 0 To 9
           ' Chr(48 + Ri) gives "0" to "9", and Chr(65 + Ri - 10) gives "A" to "Z" for the values
           ' 10 to 35.
-          Result = CStr(Chr(48 + Ri))
+          DigitChar = CStr(Chr(48 + Ri))
         Case Else
-          Result = CStr(Chr(65 + Ri - 10))
+          DigitChar = CStr(Chr(65 + Ri - 10))
       End Select
 
-      ' 3. Concatenate result to the right end of Result.
+      ' 3. Put DigitChar on the left end of Result.
 
-      ResultK = Result & ResultK
+
+      Result = DigitChar & Result
 
       ' Continue with the quotient of the division.
       Number = Number \ N
 
     Loop
 
-    Return ResultK
+    Return Result
 
   End Function
 
@@ -1325,7 +1326,7 @@ Module modCommon
     ' date.
     Dim TempDate As Date = FileDateTime(Application.ExecutablePath)
     Dim LocL As Integer
-    Dim TempDate1 As String
+    Dim ReleaseDateText As String
 
     Temp = My.Application.Info.Copyright
 
@@ -1345,14 +1346,14 @@ Module modCommon
 
       MyCopyright = Trim(Left(Temp, LocL - 1))
 
-      TempDate1 = Mid(Temp, LocL + 1)
+      ReleaseDateText = Mid(Temp, LocL + 1)
 
       'Remove trailing ")".
-      TempDate1 = Left(TempDate1, Len(TempDate1) - 1)
+      ReleaseDateText = Left(ReleaseDateText, Len(ReleaseDateText) - 1)
 
       'Get release date
-      If IsDate(TempDate1) Then
-        MyReleaseDate = Format(CDate(TempDate1), "MMMM dd, yyyy")
+      If IsDate(ReleaseDateText) Then
+        MyReleaseDate = Format(CDate(ReleaseDateText), "MMMM dd, yyyy")
       Else
         MyReleaseDate = Format(TempDate, "MMMM dd, yyyy")
       End If
@@ -1379,25 +1380,25 @@ Module modCommon
   ''' </summary>
   Private Sub InitializeProgramVersion(Optional LastDotPos As Integer = 2)
 
-    Dim AllinOne As String
-    Dim DotPos1, DotPos2, DotPos3, DotPos4, Position As Integer
+    Dim VersionText As String
+    Dim DotPos1, DotPos2, DotPos3, DotPos4 As Integer
 
-    AllinOne = Application.ProductVersion
+    VersionText = Application.ProductVersion
 
-    DotPos1 = InStr(AllinOne, ".")
-    DotPos2 = InStr(DotPos1 + 1, AllinOne, ".")
-    DotPos3 = InStr(DotPos2 + 1, AllinOne, ".")
-    DotPos4 = Len(AllinOne) + 1
+    DotPos1 = InStr(VersionText, ".")
+    DotPos2 = InStr(DotPos1 + 1, VersionText, ".")
+    DotPos3 = InStr(DotPos2 + 1, VersionText, ".")
+    DotPos4 = Len(VersionText) + 1
 
     Select Case LastDotPos
       Case 1
-        MyVersion = Left(AllinOne, DotPos1 - 1)
+        MyVersion = Left(VersionText, DotPos1 - 1)
       Case 2
-        MyVersion = Left(AllinOne, DotPos2 - 1)
+        MyVersion = Left(VersionText, DotPos2 - 1)
       Case 3
-        MyVersion = Left(AllinOne, DotPos3 - 1)
+        MyVersion = Left(VersionText, DotPos3 - 1)
       Case 4
-        MyVersion = Left(AllinOne, DotPos4 - 1)
+        MyVersion = Left(VersionText, DotPos4 - 1)
     End Select
 
   End Sub
@@ -1424,13 +1425,13 @@ Module modCommon
     ' Writes the specified logic exception error to the screen and to the program log file.
 
     Dim SL As Integer
-    Dim StackTrace As String
+    Dim LogEntry As String
 
     'Standard Header
-    StackTrace = MyName & " v" & MyVersion & " (" & MyReleaseDate & ") -- " & Format(Now, "yyyy-MM-dd HH:mm:ss (zzz)")
+    LogEntry = MyName & " v" & MyVersion & " (" & MyReleaseDate & ") -- " & Format(Now, "yyyy-MM-dd HH:mm:ss (zzz)")
     ' SL makes the dashed and equals-sign rules as long as the header line.
-    SL = StackTrace.Length
-    StackTrace = StackTrace & vbCrLf & StrDup(SL, "-") & _
+    SL = LogEntry.Length
+    LogEntry = LogEntry & vbCrLf & StrDup(SL, "-") & _
                  vbCrLf & "Source:  " & ex.Source & _
                  vbCrLf & "Method:  " & ex.TargetSite.ToString & _
                  vbCrLf & "Type:  " & ex.GetType.ToString & _
@@ -1443,10 +1444,10 @@ Module modCommon
     End If
 
     ' The log is appended, never overwritten, so entries build up across runs.
-    My.Computer.FileSystem.WriteAllText(MyDataPath & MyName & " Error Log.txt", StackTrace, Append:=True)
+    My.Computer.FileSystem.WriteAllText(MyDataPath & MyName & " Error Log.txt", LogEntry, Append:=True)
 
     If DisplayError Then
-      MsgBox(StackTrace, MsgBoxStyle.Information, "ERROR")
+      MsgBox(LogEntry, MsgBoxStyle.Information, "ERROR")
     End If
 
   End Sub
