@@ -44,7 +44,6 @@ Public Class dlgColorPicker
             lblBox.Name = "lblBox" & Format(i, "00")
             lblBox.AutoSize = False
             lblBox.Size = New Size(BoxSize, BoxSize)
-
             lblBox.Location = New Point(Xoffset, Yoffset)
 
             lblBox.BorderStyle = BorderStyle.FixedSingle

@@ -28,7 +28,6 @@ Public Class frmClock
                 ' The 1900 date never equals today, so the first tick always runs the daily reset
                 ' and sets AlarmEnabled from the loaded alarm settings.
                 AlarmStatus(AlarmNr).StatusResetDate = #1/1/1900#
-
             Next
             'Get time zone info from registry:
             If Not GetTimeZoneDataFromRegistry(s) Then Throw New ApplicationException(s)
@@ -574,7 +573,7 @@ Public Class frmClock
         Dim ClockInfo As strucClockSetupInfo
 
         If Now() >= ScrollClocksTarget Then
-            ScrollClocksTarget = DateAndTime.Now().AddSeconds(CDbl(ScrollDelay))
+            ScrollClocksTarget = DateAndTime.Now().AddSeconds(ScrollDelay)
             ShowClock = False
             Do Until ShowClock = True
                 ' Wrap back after the fifth clock and skip hidden clocks until a shown one is
@@ -603,42 +602,42 @@ Public Class frmClock
         pnlLocalClock.Size = New Size(NewClockSize.PanelW, NewClockSize.PanelH)
         lblLocalName.Location = New Point(0, 0)
         lblLocalName.Size = New Size(NewClockSize.LabelW, NewClockSize.NameH)
-        lblLocalName.Font = New Font(CStr("Times New Roman"), CSng(NewClockSize.NameFont))
+        lblLocalName.Font = New Font("Times New Roman", NewClockSize.NameFont)
         lblLocalTime.Location = New Point(0, NewClockSize.TimeT)
         lblLocalTime.Size = New Size(NewClockSize.LabelW, NewClockSize.TimeH)
-        lblLocalTime.Font = New Font(CStr("Arial"), CSng(NewClockSize.TimeFont))
+        lblLocalTime.Font = New Font("Arial", NewClockSize.TimeFont)
 
         pnlUTCclock.Size = New Size(NewClockSize.PanelW, NewClockSize.PanelH)
         lblUTCname.Location = New Point(0, 0)
         lblUTCname.Size = New Size(NewClockSize.LabelW, NewClockSize.NameH)
-        lblUTCname.Font = New Font(CStr("Times New Roman"), CSng(NewClockSize.NameFont))
+        lblUTCname.Font = New Font("Times New Roman", NewClockSize.NameFont)
         lblUTCtime.Location = New Point(0, NewClockSize.TimeT)
         lblUTCtime.Size = New Size(NewClockSize.LabelW, NewClockSize.TimeH)
-        lblUTCtime.Font = New Font(CStr("Arial"), CSng(NewClockSize.TimeFont))
+        lblUTCtime.Font = New Font("Arial", NewClockSize.TimeFont)
 
         pnlWorldClock1.Size = New Size(NewClockSize.PanelW, NewClockSize.PanelH)
         lblWorld1Name.Location = New Point(0, 0)
         lblWorld1Name.Size = New Size(NewClockSize.LabelW, NewClockSize.NameH)
-        lblWorld1Name.Font = New Font(CStr("Times New Roman"), CSng(NewClockSize.NameFont))
+        lblWorld1Name.Font = New Font("Times New Roman", NewClockSize.NameFont)
         lblWorld1Time.Location = New Point(0, NewClockSize.TimeT)
         lblWorld1Time.Size = New Size(NewClockSize.LabelW, NewClockSize.TimeH)
-        lblWorld1Time.Font = New Font(CStr("Arial"), CSng(NewClockSize.TimeFont))
+        lblWorld1Time.Font = New Font("Arial", NewClockSize.TimeFont)
 
         pnlWorldClock2.Size = New Size(NewClockSize.PanelW, NewClockSize.PanelH)
         lblWorld2Name.Location = New Point(0, 0)
         lblWorld2Name.Size = New Size(NewClockSize.LabelW, NewClockSize.NameH)
-        lblWorld2Name.Font = New Font(CStr("Times New Roman"), CSng(NewClockSize.NameFont))
+        lblWorld2Name.Font = New Font("Times New Roman", NewClockSize.NameFont)
         lblWorld2Time.Location = New Point(0, NewClockSize.TimeT)
         lblWorld2Time.Size = New Size(NewClockSize.LabelW, NewClockSize.TimeH)
-        lblWorld2Time.Font = New Font(CStr("Arial"), CSng(NewClockSize.TimeFont))
+        lblWorld2Time.Font = New Font("Arial", NewClockSize.TimeFont)
 
         pnlWorldClock3.Size = New Size(NewClockSize.PanelW, NewClockSize.PanelH)
         lblWorld3Name.Location = New Point(0, 0)
         lblWorld3Name.Size = New Size(NewClockSize.LabelW, NewClockSize.NameH)
-        lblWorld3Name.Font = New Font(CStr("Times New Roman"), CSng(NewClockSize.NameFont))
+        lblWorld3Name.Font = New Font("Times New Roman", NewClockSize.NameFont)
         lblWorld3Time.Location = New Point(0, NewClockSize.TimeT)
         lblWorld3Time.Size = New Size(NewClockSize.LabelW, NewClockSize.TimeH)
-        lblWorld3Time.Font = New Font(CStr("Arial"), CSng(NewClockSize.TimeFont))
+        lblWorld3Time.Font = New Font("Arial", NewClockSize.TimeFont)
 
     End Sub
 

@@ -433,8 +433,7 @@ Partial Public Class frmSetup
             ' Whichever of the three spinners changed, the length is rebuilt from all three.
             ' NumericUpDown.Value is Decimal, so Convert.ToInt32 rounds any fraction. TimeSpan
             ' carries overflowing parts upward, so 0 h, 90 min, 75 s gives 1:31:15.
-            Dim tspTimerLength As TimeSpan = New TimeSpan(Convert.ToInt32(udTimerHours.Value), Convert.ToInt32(udTimerMinutes.Value), Convert.ToInt32(udTimerSeconds.Value))
-            TimerLength = tspTimerLength
+            TimerLength = New TimeSpan(Convert.ToInt32(udTimerHours.Value), Convert.ToInt32(udTimerMinutes.Value), Convert.ToInt32(udTimerSeconds.Value))
             SetupChanged = True
         End If
     End Sub
@@ -444,8 +443,7 @@ Partial Public Class frmSetup
         If Not InitializingDisplay Then
             ' Built the same way as the timer length. Whichever spinner changed, all three are
             ' read, so 0 h, 0 min, 90 s gives a warning time of 0:01:30.
-            Dim tspWarningTime As TimeSpan = New TimeSpan(Convert.ToInt32(udWarningHours.Value), Convert.ToInt32(udWarningMinutes.Value), Convert.ToInt32(udWarningSeconds.Value))
-            WarningTime = tspWarningTime
+            WarningTime = New TimeSpan(Convert.ToInt32(udWarningHours.Value), Convert.ToInt32(udWarningMinutes.Value), Convert.ToInt32(udWarningSeconds.Value))
             SetupChanged = True
         End If
     End Sub

@@ -68,12 +68,9 @@ Partial Public Class frmSetup
 
         'DISPLAY WORLD1 TAB
 
-        Dim p As Integer
-
         ' FindStringExact returns -1 when no item matches the saved description. Setting
         ' SelectedIndex to -1 then leaves the list with no selection rather than failing.
-        p = cboWorldTime1.FindStringExact(ClockSetupInfo(enumClock.CLOCK_WORLD1).Description)
-        cboWorldTime1.SelectedIndex = p
+        cboWorldTime1.SelectedIndex = cboWorldTime1.FindStringExact(ClockSetupInfo(enumClock.CLOCK_WORLD1).Description)
 
         Select Case ClockSetupInfo(enumClock.CLOCK_WORLD1).DisplayType
             Case enumDisplayType.DISPLAY_HIDDEN
@@ -91,8 +88,7 @@ Partial Public Class frmSetup
 
         'DISPLAY WORLD2 TAB
 
-        p = cboWorldTime2.FindStringExact(ClockSetupInfo(enumClock.CLOCK_WORLD2).Description)
-        cboWorldTime2.SelectedIndex = p
+        cboWorldTime2.SelectedIndex = cboWorldTime2.FindStringExact(ClockSetupInfo(enumClock.CLOCK_WORLD2).Description)
 
         Select Case ClockSetupInfo(enumClock.CLOCK_WORLD2).DisplayType
             Case enumDisplayType.DISPLAY_HIDDEN
@@ -110,8 +106,7 @@ Partial Public Class frmSetup
 
         'DISPLAY WORLD3 TAB
 
-        p = cboWorldTime3.FindStringExact(ClockSetupInfo(enumClock.CLOCK_WORLD3).Description)
-        cboWorldTime3.SelectedIndex = p
+        cboWorldTime3.SelectedIndex = cboWorldTime3.FindStringExact(ClockSetupInfo(enumClock.CLOCK_WORLD3).Description)
 
         Select Case ClockSetupInfo(enumClock.CLOCK_WORLD3).DisplayType
             Case enumDisplayType.DISPLAY_HIDDEN

@@ -74,7 +74,6 @@ Public Class frmTimer
     Private Sub tmrCountdownTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrCountdownTimer.Tick
         Dim pos As Integer
         Dim tspRemaining As TimeSpan
-
         Dim msg As String
 
         If TimerRunning Then
@@ -153,19 +152,19 @@ Public Class frmTimer
             'Set timer value label position
             lblTimerValue.Size = New Size(.PanelW - 20, .PanelH - 52)
             lblTimerValue.Location = New Point(2, 2)
-            lblTimerValue.Font = New Font("Arial", CType(.TimerFont, Single), FontStyle.Bold)
+            lblTimerValue.Font = New Font("Arial", .TimerFont, FontStyle.Bold)
             'Set timer start button position
             btnTimerStart.Width = (pnlTimerValue.Width - 16) \ 3
             btnTimerStart.Location = New Point(8, pnlTimerValue.Top + pnlTimerValue.Height + 8)
-            btnTimerStart.Font = New Font("Arial", CType(.ButtonFont, Single))
+            btnTimerStart.Font = New Font("Arial", .ButtonFont)
             'Set timer silence button position
             btnTimerSilence.Width = btnTimerStart.Width
             btnTimerSilence.Location = New Point(btnTimerStart.Left + btnTimerStart.Width + 8, btnTimerStart.Top)
-            btnTimerSilence.Font = New Font("Arial", CType(.ButtonFont, Single))
+            btnTimerSilence.Font = New Font("Arial", .ButtonFont)
             'Set timer reset button position
             btnTimerReset.Width = btnTimerStart.Width
             btnTimerReset.Location = New Point(btnTimerSilence.Left + btnTimerSilence.Width + 8, btnTimerStart.Top)
-            btnTimerReset.Font = New Font("Arial", CType(.ButtonFont, Single))
+            btnTimerReset.Font = New Font("Arial", .ButtonFont)
         End With
     End Sub
 

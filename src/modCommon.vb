@@ -1138,13 +1138,12 @@ Module modCommon
         Case 0 To 9
           ' Chr(48 + Ri) gives "0" to "9", and Chr(65 + Ri - 10) gives "A" to "Z" for the values
           ' 10 to 35.
-          DigitChar = CStr(Chr(48 + Ri))
+          DigitChar = Chr(48 + Ri)
         Case Else
-          DigitChar = CStr(Chr(65 + Ri - 10))
+          DigitChar = Chr(65 + Ri - 10)
       End Select
 
       ' 3. Put DigitChar on the left end of Result.
-
 
       Result = DigitChar & Result
 
