@@ -128,11 +128,11 @@ Public Class frmClock
         ' While the setup dialog is open, no times are shown and no alarms are processed. The
         ' daily alarm reset above still runs.
         If frmSetup.Visible = False Then
-            ClockTimes(0) = System.DateTime.Now
-            ClockTimes(1) = System.DateTime.UtcNow
-            ClockTimes(2) = AuxNow(enumClock.CLOCK_WORLD1)
-            ClockTimes(3) = AuxNow(enumClock.CLOCK_WORLD2)
-            ClockTimes(4) = AuxNow(enumClock.CLOCK_WORLD3)
+            ClockTimes(enumClock.CLOCK_LOCAL) = System.DateTime.Now
+            ClockTimes(enumClock.CLOCK_UTC) = System.DateTime.UtcNow
+            ClockTimes(enumClock.CLOCK_WORLD1) = AuxNow(enumClock.CLOCK_WORLD1)
+            ClockTimes(enumClock.CLOCK_WORLD2) = AuxNow(enumClock.CLOCK_WORLD2)
+            ClockTimes(enumClock.CLOCK_WORLD3) = AuxNow(enumClock.CLOCK_WORLD3)
             DisplayTimes()
             ProcessAlarms()
         End If
@@ -160,29 +160,29 @@ Public Class frmClock
     Default Public Property TimeZoneNameColor(ByVal ClockNr As Byte) As System.Drawing.Color
         Get
             Select Case ClockNr
-                Case 0
+                Case enumClock.CLOCK_LOCAL
                     TimeZoneNameColor = lblLocalName.ForeColor
-                Case 1
+                Case enumClock.CLOCK_UTC
                     TimeZoneNameColor = lblUTCname.ForeColor
-                Case 2
+                Case enumClock.CLOCK_WORLD1
                     TimeZoneNameColor = lblWorld1Name.ForeColor
-                Case 3
+                Case enumClock.CLOCK_WORLD2
                     TimeZoneNameColor = lblWorld2Name.ForeColor
-                Case 4
+                Case enumClock.CLOCK_WORLD3
                     TimeZoneNameColor = lblWorld3Name.ForeColor
             End Select
         End Get
         Set(ByVal Value As System.Drawing.Color)
             Select Case ClockNr
-                Case 0
+                Case enumClock.CLOCK_LOCAL
                     lblLocalName.ForeColor = Value
-                Case 1
+                Case enumClock.CLOCK_UTC
                     lblUTCname.ForeColor = Value
-                Case 2
+                Case enumClock.CLOCK_WORLD1
                     lblWorld1Name.ForeColor = Value
-                Case 3
+                Case enumClock.CLOCK_WORLD2
                     lblWorld2Name.ForeColor = Value
-                Case 4
+                Case enumClock.CLOCK_WORLD3
                     lblWorld3Name.ForeColor = Value
             End Select
         End Set
@@ -191,29 +191,29 @@ Public Class frmClock
     Public Property TimeZoneTimeColor(ByVal ClockNr As Byte) As System.Drawing.Color
         Get
             Select Case ClockNr
-                Case 0
+                Case enumClock.CLOCK_LOCAL
                     TimeZoneTimeColor = lblLocalTime.ForeColor
-                Case 1
+                Case enumClock.CLOCK_UTC
                     TimeZoneTimeColor = lblUTCtime.ForeColor
-                Case 2
+                Case enumClock.CLOCK_WORLD1
                     TimeZoneTimeColor = lblWorld1Time.ForeColor
-                Case 3
+                Case enumClock.CLOCK_WORLD2
                     TimeZoneTimeColor = lblWorld2Time.ForeColor
-                Case 4
+                Case enumClock.CLOCK_WORLD3
                     TimeZoneTimeColor = lblWorld3Time.ForeColor
             End Select
         End Get
         Set(ByVal Value As System.Drawing.Color)
             Select Case ClockNr
-                Case 0
+                Case enumClock.CLOCK_LOCAL
                     lblLocalTime.ForeColor = Value
-                Case 1
+                Case enumClock.CLOCK_UTC
                     lblUTCtime.ForeColor = Value
-                Case 2
+                Case enumClock.CLOCK_WORLD1
                     lblWorld1Time.ForeColor = Value
-                Case 3
+                Case enumClock.CLOCK_WORLD2
                     lblWorld2Time.ForeColor = Value
-                Case 4
+                Case enumClock.CLOCK_WORLD3
                     lblWorld3Time.ForeColor = Value
             End Select
         End Set
@@ -226,33 +226,33 @@ Public Class frmClock
     Public Property TimeZoneBackColor(ByVal ClockNr As Byte) As System.Drawing.Color
         Get
             Select Case ClockNr
-                Case 0
+                Case enumClock.CLOCK_LOCAL
                     TimeZoneBackColor = lblLocalName.BackColor
-                Case 1
+                Case enumClock.CLOCK_UTC
                     TimeZoneBackColor = lblUTCname.BackColor
-                Case 2
+                Case enumClock.CLOCK_WORLD1
                     TimeZoneBackColor = lblWorld1Name.BackColor
-                Case 3
+                Case enumClock.CLOCK_WORLD2
                     TimeZoneBackColor = lblWorld2Name.BackColor
-                Case 4
+                Case enumClock.CLOCK_WORLD3
                     TimeZoneBackColor = lblWorld3Name.BackColor
             End Select
         End Get
         Set(ByVal Value As System.Drawing.Color)
             Select Case ClockNr
-                Case 0
+                Case enumClock.CLOCK_LOCAL
                     lblLocalName.BackColor = Value
                     lblLocalTime.BackColor = Value
-                Case 1
+                Case enumClock.CLOCK_UTC
                     lblUTCname.BackColor = Value
                     lblUTCtime.BackColor = Value
-                Case 2
+                Case enumClock.CLOCK_WORLD1
                     lblWorld1Name.BackColor = Value
                     lblWorld1Time.BackColor = Value
-                Case 3
+                Case enumClock.CLOCK_WORLD2
                     lblWorld2Name.BackColor = Value
                     lblWorld2Time.BackColor = Value
-                Case 4
+                Case enumClock.CLOCK_WORLD3
                     lblWorld3Name.BackColor = Value
                     lblWorld3Time.BackColor = Value
             End Select

@@ -337,15 +337,15 @@ Partial Public Class frmSetup
             ' The cases cover trackbar values 0 to 4. Any other value leaves the label text as it
             ' was.
             Select Case ClockSize
-                Case 0 'Smallest
+                Case enumClockSize.SMALLEST_CLOCK
                     lblClockSize.Text = "Clock Size (Smallest)"
-                Case 1 'Smaller
+                Case enumClockSize.SMALLER_CLOCK
                     lblClockSize.Text = "Clock Size (Smaller)"
-                Case 2 'Small
+                Case enumClockSize.MEDIUM_CLOCK
                     lblClockSize.Text = "Clock Size (Medium)"
-                Case 3
+                Case enumClockSize.LARGER_CLOCK
                     lblClockSize.Text = "Clock Size (Larger)"
-                Case 4
+                Case enumClockSize.LARGEST_CLOCK
                     lblClockSize.Text = "Clock Size (Largest)"
             End Select
             ' Setting rbSingle.Checked raises rbArrangementCheckedChanged. That stores

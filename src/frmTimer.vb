@@ -88,7 +88,7 @@ Public Class frmTimer
             lblTimerValue.Text = msg
             ' At or past zero the tick keeps firing while running, so the red display and the
             ' sound repeat on every tick until silenced, reset or stopped.
-            If tspRemaining <= TimeSpan.Parse("00:00:00", culture) Then
+            If tspRemaining <= TimeSpan.Zero Then
                 'End of countdown
                 If Len(Trim(TimerMessage)) = 0 Then
                     lblTimerValue.Text = "00:00:00"

@@ -867,12 +867,12 @@ Module modWorldClock
                 Dim drClocks As DataRow = dtClocks.NewRow
                 drClocks("ClockID") = I
                 Select Case I
-                    Case 0  'Local, 12 hour display
-                        drClocks("DisplayType") = 1
-                    Case 1  'UTC, 24 hour display
-                        drClocks("DisplayType") = 2
-                    Case Else   'Hidden
-                        drClocks("DisplayType") = 0
+                    Case enumClock.CLOCK_LOCAL
+                        drClocks("DisplayType") = enumDisplayType.DISPLAY_12HOUR
+                    Case enumClock.CLOCK_UTC
+                        drClocks("DisplayType") = enumDisplayType.DISPLAY_24HOUR
+                    Case Else
+                        drClocks("DisplayType") = enumDisplayType.DISPLAY_HIDDEN
 
                 End Select
                 drClocks("Description") = "" 'Description
@@ -891,7 +891,7 @@ Module modWorldClock
                 drAlarms("AlarmType") = enumAlarmType.ALARM_OFF
                 drAlarms("AlarmTime") = New TimeSpan(0, 0, 0).ToString("c")
                 drAlarms("AlarmDays") = ""
-                drAlarms("ClockID") = 0
+                drAlarms("ClockID") = enumClock.CLOCK_LOCAL
                 dtAlarms.Rows.Add(drAlarms)
             Next
 
