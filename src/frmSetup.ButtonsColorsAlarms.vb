@@ -41,7 +41,6 @@ Partial Public Class frmSetup
     ''' </summary>
     Private Sub btnResumeExit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnExit.Click, btnResume.Click
         Try
-            'error fix
             Dim sErrMessage As String = ""
 
             'if setup data was modified, ask user if it should be saved
@@ -51,7 +50,7 @@ Partial Public Class frmSetup
                     If SaveXMLdata(SetupDataFileName(), dsSetup, sErrMessage) = False Then
                         ' A save failure goes to the Catch below, which reports it and ends the
                         ' program.
-                        Throw New ApplicationException(sErrMessage)                                     'error?
+                        Throw New ApplicationException(sErrMessage)
                     End If
                 End If
 
@@ -408,4 +407,3 @@ Partial Public Class frmSetup
 #End Region
 
 End Class
-'namespace
