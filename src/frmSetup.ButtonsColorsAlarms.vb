@@ -295,7 +295,7 @@ Partial Public Class frmSetup
 
 #Region "EVENT PROCEDURES - ALARMS"
 
-    Private Sub cboAlarm1Clock_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboAlarm1Clock.SelectedIndexChanged, cboAlarm2Clock.SelectedIndexChanged, _
+    Private Sub cboAlarmClock_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboAlarm1Clock.SelectedIndexChanged, cboAlarm2Clock.SelectedIndexChanged, _
             cboAlarm3Clock.SelectedIndexChanged, cboAlarm4Clock.SelectedIndexChanged, cboAlarm5Clock.SelectedIndexChanged
         'alarm clock time zone changed
         If Not InitializingDisplay Then
