@@ -304,7 +304,6 @@ Module modWorldClock
             Dim DetailDataRows() As DataRow
             Dim sPosition As String
             Dim arPosition() As String
-            Dim TempPoint As Point
 
             DetailDataRows = dsSetup.Tables("Setup").Select("SetupParameter = 'ClockPosition'")
             If DetailDataRows.Length = 1 Then
@@ -313,11 +312,9 @@ Module modWorldClock
                 ' Val skips the space after the comma. A value with no comma throws on
                 ' arPosition(1).
                 arPosition = Split(sPosition, ",")
-                TempPoint = New Point(Val(arPosition(0)), Val(arPosition(1)))
-                Return TempPoint
+                Return New Point(Val(arPosition(0)), Val(arPosition(1)))
             Else
-                TempPoint = New Point(0, 0)
-                Return TempPoint
+                Return New Point(0, 0)
             End If
 
         End Get
@@ -651,17 +648,14 @@ Module modWorldClock
             Dim DetailDataRows() As DataRow
             Dim sPosition As String
             Dim arPosition() As String
-            Dim TempPoint As Point
 
             DetailDataRows = dsSetup.Tables("Setup").Select("SetupParameter = 'TimerPosition'")
             If DetailDataRows.Length = 1 Then
                 sPosition = CStr(DetailDataRows(0)("ParameterValue"))
                 arPosition = Split(sPosition, ",")
-                TempPoint = New Point(Val(arPosition(0)), Val(arPosition(1)))
-                Return TempPoint
+                Return New Point(Val(arPosition(0)), Val(arPosition(1)))
             Else
-                TempPoint = New Point(0, 0)
-                Return TempPoint
+                Return New Point(0, 0)
             End If
 
         End Get
